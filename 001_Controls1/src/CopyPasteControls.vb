@@ -49,6 +49,8 @@ Public Class CopyPasteControls
                 Try
                     If Property_Renamed.Name = "Rtf" Then
                         sRTF = oControlStorage.PropertyList(Property_Renamed.Name).ToString
+                    ElseIf Property_Renamed.Name = "Image" Then
+                        oBitmap = CType(New System.Drawing.ImageConverter().ConvertFrom(Convert.FromBase64String(oControlStorage.PropertyList(Property_Renamed.Name).ToString)), Image)
                     Else
                         If Property_Renamed.Name = "Editable" Then
                             bEnableCopyControl = CBool(oControlStorage.PropertyList(Property_Renamed.Name).ToString)

@@ -310,7 +310,7 @@ Partial Public Class DateTimePicker
         End Set
     End Property
 
-    Private Sub ttToolTip_Draw(sender As Object, e As System.Windows.Forms.DrawToolTipEventArgs)
+    Private Sub ttToolTip_Draw(sender As Object, e As System.Windows.Forms.DrawToolTipEventArgs) Handles ttToolTip.Draw
         e.DrawBackground()
         e.DrawBorder()
         e.DrawText()

@@ -1896,6 +1896,20 @@ Public Class ImageBox
         '___________________ fertig ;-) ___________________
         DitheringGauss = BildMatrix
     End Function
+    ''' <summary>
+    ''' Sets the cell to black (0) or white (255) at the threshold 128 and passes the error on to
+    ''' the cells not yet visited: 7/16 right, 3/16 below left, 5/16 below, 1/16 below right.
+    ''' </summary>
+    Private Sub DitheringBerechnen(ByVal y As Integer, ByVal x As Integer)
+        Dim nOld As Integer = DitheringArray(y, x)
+        Dim nNew As Integer = If(nOld < 128, 0, 255)
+        Dim nError As Integer = nOld - nNew
+        DitheringArray(y, x) = nNew
+        DitheringArray(y, x + 1) += nError * 7 \ 16
+        DitheringArray(y + 1, x - 1) += nError * 3 \ 16
+        DitheringArray(y + 1, x) += nError * 5 \ 16
+        DitheringArray(y + 1, x + 1) += nError \ 16
+    End Sub
     ' Listing 1 (Basismodul) 
     Private DitheringArray As Integer(,)
     Private VecColor As Integer() = New Integer(765) {}

@@ -46,7 +46,7 @@ Partial Class About
 		'pbOk
 		'
 		Me.pbOk.AutoEllipsis = True
-		Me.pbOk.ButtonType = Controls1.PushButton.eButtonType.Standard
+		Me.pbOk.ButtonType = Controls1.PushButton.eButtonType.DEFAULT
 		Me.pbOk.Code = Nothing
 		Me.pbOk.Cursor = System.Windows.Forms.Cursors.Default
 		Me.pbOk.DialogResult = System.Windows.Forms.DialogResult.Cancel
@@ -62,7 +62,7 @@ Partial Class About
 		Me.pbOk.Location = New System.Drawing.Point(360, 338)
 		Me.pbOk.Mark = False
 		Me.pbOk.Name = "pbOk"
-		Me.pbOk.Picture = Controls1.PushButton.ePicture.pbNONE
+		Me.pbOk.Picture = Controls1.PushButton.ePicture.None
 		Me.pbOk.ReducedEditable = False
 		Me.pbOk.Report = Nothing
 		Me.pbOk.ShowHelp = False
@@ -74,7 +74,7 @@ Partial Class About
 		Me.pbOk.TransparentColor = "#D4D0C8"
 		Me.pbOk.UserdefindPicture = Nothing
 		Me.pbOk.UseVisualStyleBackColor = False
-		Me.pbOk.Valence = Controls1.cValence.vBright
+		Me.pbOk.Valence = 0
 		'
 		'frInfo
 		'

@@ -249,11 +249,6 @@ Partial Friend Class Functions
 
 #End Region
 
-    Public Enum eCompilerType
-        VisualBasic = 0
-        CSharp = 1
-    End Enum
-
     ''' <summary>
     ''' Numbers are assigned explicitly, so renumbering changes the meaning of any value already
     ''' stored as an integer.

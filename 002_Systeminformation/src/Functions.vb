@@ -306,8 +306,6 @@ Partial Friend Class Functions
         Dim rKey As RegistryKey
         Dim sVersion As String
 
-        GetOperationSystemWMI()
-
         Try
             rKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion", False)
             ' The result has the form "CurrentVersion.CurrentBuildNumber", for example "6.3" &

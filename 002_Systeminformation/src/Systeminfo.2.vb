@@ -297,7 +297,7 @@ Partial Public Class Systeminfo
     Me.dfDomain.BackColor = System.Drawing.SystemColors.Control
     Me.dfDomain.Code = Nothing
     Me.dfDomain.Cursor = System.Windows.Forms.Cursors.IBeam
-    Me.dfDomain.DataFieldType = Controls1.DataField.eFieldType.Text
+    Me.dfDomain.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
     Me.dfDomain.Editable = False
     Me.dfDomain.ErrorProvider = True
     Me.dfDomain.FieldType = Controls1.DataField.eFieldType2.Text
@@ -360,7 +360,7 @@ Partial Public Class Systeminfo
     Me.dfNetworkSend6.BackColor = System.Drawing.SystemColors.Control
     Me.dfNetworkSend6.Code = Nothing
     Me.dfNetworkSend6.Cursor = System.Windows.Forms.Cursors.IBeam
-    Me.dfNetworkSend6.DataFieldType = Controls1.DataField.eFieldType.Text
+    Me.dfNetworkSend6.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
     Me.dfNetworkSend6.Editable = False
     Me.dfNetworkSend6.ErrorProvider = True
     Me.dfNetworkSend6.FieldType = Controls1.DataField.eFieldType2.Text
@@ -400,7 +400,7 @@ Partial Public Class Systeminfo
     Me.dfNetworkReceived6.BackColor = System.Drawing.SystemColors.Control
     Me.dfNetworkReceived6.Code = Nothing
     Me.dfNetworkReceived6.Cursor = System.Windows.Forms.Cursors.IBeam
-    Me.dfNetworkReceived6.DataFieldType = Controls1.DataField.eFieldType.Text
+    Me.dfNetworkReceived6.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
     Me.dfNetworkReceived6.Editable = False
     Me.dfNetworkReceived6.ErrorProvider = True
     Me.dfNetworkReceived6.FieldType = Controls1.DataField.eFieldType2.Text
@@ -440,7 +440,7 @@ Partial Public Class Systeminfo
     Me.dfNetworkSent.BackColor = System.Drawing.SystemColors.Control
     Me.dfNetworkSent.Code = Nothing
     Me.dfNetworkSent.Cursor = System.Windows.Forms.Cursors.IBeam
-    Me.dfNetworkSent.DataFieldType = Controls1.DataField.eFieldType.Text
+    Me.dfNetworkSent.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
     Me.dfNetworkSent.Editable = False
     Me.dfNetworkSent.ErrorProvider = True
     Me.dfNetworkSent.FieldType = Controls1.DataField.eFieldType2.Text
@@ -503,7 +503,7 @@ Partial Public Class Systeminfo
     Me.dfNetworkReceived.BackColor = System.Drawing.SystemColors.Control
     Me.dfNetworkReceived.Code = Nothing
     Me.dfNetworkReceived.Cursor = System.Windows.Forms.Cursors.IBeam
-    Me.dfNetworkReceived.DataFieldType = Controls1.DataField.eFieldType.Text
+    Me.dfNetworkReceived.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
     Me.dfNetworkReceived.Editable = False
     Me.dfNetworkReceived.ErrorProvider = True
     Me.dfNetworkReceived.FieldType = Controls1.DataField.eFieldType2.Text
@@ -619,7 +619,7 @@ Partial Public Class Systeminfo
     Me.dfBatteryChargeStatus.BackColor = System.Drawing.SystemColors.Control
     Me.dfBatteryChargeStatus.Code = Nothing
     Me.dfBatteryChargeStatus.Cursor = System.Windows.Forms.Cursors.IBeam
-    Me.dfBatteryChargeStatus.DataFieldType = Controls1.DataField.eFieldType.Text
+    Me.dfBatteryChargeStatus.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
     Me.dfBatteryChargeStatus.Editable = False
     Me.dfBatteryChargeStatus.ErrorProvider = True
     Me.dfBatteryChargeStatus.FieldType = Controls1.DataField.eFieldType2.Text
@@ -659,7 +659,7 @@ Partial Public Class Systeminfo
     Me.dfBatteryLifeRemaining.BackColor = System.Drawing.SystemColors.Control
     Me.dfBatteryLifeRemaining.Code = Nothing
     Me.dfBatteryLifeRemaining.Cursor = System.Windows.Forms.Cursors.IBeam
-    Me.dfBatteryLifeRemaining.DataFieldType = Controls1.DataField.eFieldType.Text
+    Me.dfBatteryLifeRemaining.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
     Me.dfBatteryLifeRemaining.Editable = False
     Me.dfBatteryLifeRemaining.ErrorProvider = True
     Me.dfBatteryLifeRemaining.FieldType = Controls1.DataField.eFieldType2.Text
@@ -723,7 +723,7 @@ Partial Public Class Systeminfo
     Me.dfBatteryFullLifetime.BackColor = System.Drawing.SystemColors.Control
     Me.dfBatteryFullLifetime.Code = Nothing
     Me.dfBatteryFullLifetime.Cursor = System.Windows.Forms.Cursors.IBeam
-    Me.dfBatteryFullLifetime.DataFieldType = Controls1.DataField.eFieldType.Text
+    Me.dfBatteryFullLifetime.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
     Me.dfBatteryFullLifetime.Editable = False
     Me.dfBatteryFullLifetime.ErrorProvider = True
     Me.dfBatteryFullLifetime.FieldType = Controls1.DataField.eFieldType2.Text
@@ -818,7 +818,7 @@ Partial Public Class Systeminfo
     Me.dfPowerLineStatus.BackColor = System.Drawing.SystemColors.Control
     Me.dfPowerLineStatus.Code = Nothing
     Me.dfPowerLineStatus.Cursor = System.Windows.Forms.Cursors.IBeam
-    Me.dfPowerLineStatus.DataFieldType = Controls1.DataField.eFieldType.Text
+    Me.dfPowerLineStatus.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
     Me.dfPowerLineStatus.Editable = False
     Me.dfPowerLineStatus.ErrorProvider = True
     Me.dfPowerLineStatus.FieldType = Controls1.DataField.eFieldType2.Text

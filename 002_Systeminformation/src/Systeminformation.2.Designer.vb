@@ -6,7 +6,7 @@ Partial Class Systeminfo
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart10()
         Me.rbPrinterSettingsLandscape2.UseVisualStyleBackColor = True
-        Me.rbPrinterSettingsLandscape2.Valence = CType(Controls1.Button.eValence.Neutral, Short)
+        Me.rbPrinterSettingsLandscape2.Valence = 0
         '
         'dfPrinterSettingsResolution
         '
@@ -14,10 +14,10 @@ Partial Class Systeminfo
         Me.dfPrinterSettingsResolution.BackColor = System.Drawing.SystemColors.Control
         Me.dfPrinterSettingsResolution.Code = Nothing
         Me.dfPrinterSettingsResolution.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.dfPrinterSettingsResolution.DataFieldType = Controls1.DataField.eFieldType.Standard
+        Me.dfPrinterSettingsResolution.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
         Me.dfPrinterSettingsResolution.Editable = False
         Me.dfPrinterSettingsResolution.ErrorProvider = True
-        Me.dfPrinterSettingsResolution.FieldType = Controls1.DataField.eFieldType2.NoEntry
+        Me.dfPrinterSettingsResolution.FieldType = Controls1.DataField.eFieldType2.Text
         Me.dfPrinterSettingsResolution.FitToGrid = False
         Me.dfPrinterSettingsResolution.FitToGridSize = New System.Drawing.Point(10, 23)
         Me.dfPrinterSettingsResolution.FixLanguage = False
@@ -45,7 +45,7 @@ Partial Class Systeminfo
         Me.dfPrinterSettingsResolution.TabStop = False
         Me.dfPrinterSettingsResolution.TextOnlyEditable = False
         Me.dfPrinterSettingsResolution.ToolTipText = ""
-        Me.dfPrinterSettingsResolution.Valence = CType(Controls1.DataField.eValence.Neutral, Short)
+        Me.dfPrinterSettingsResolution.Valence = 0
         Me.dfPrinterSettingsResolution.Value = ""
         '
         'lbPrinterSettingsResolution
@@ -192,7 +192,7 @@ Partial Class Systeminfo
         Me.rbPrinterColorNo.TextOnlyEditable = False
         Me.rbPrinterColorNo.ToolTipText = ""
         Me.rbPrinterColorNo.UseVisualStyleBackColor = True
-        Me.rbPrinterColorNo.Valence = CType(Controls1.Button.eValence.Neutral, Short)
+        Me.rbPrinterColorNo.Valence = 0
         '
         'rbPrinterColorYes
         '
@@ -223,7 +223,7 @@ Partial Class Systeminfo
         Me.rbPrinterColorYes.TextOnlyEditable = False
         Me.rbPrinterColorYes.ToolTipText = ""
         Me.rbPrinterColorYes.UseVisualStyleBackColor = True
-        Me.rbPrinterColorYes.Valence = CType(Controls1.Button.eValence.Neutral, Short)
+        Me.rbPrinterColorYes.Valence = 0
         '
         'panPrinterDublex
         '
@@ -264,7 +264,7 @@ Partial Class Systeminfo
         Me.rbPrinterDublexNo.TextOnlyEditable = False
         Me.rbPrinterDublexNo.ToolTipText = ""
         Me.rbPrinterDublexNo.UseVisualStyleBackColor = True
-        Me.rbPrinterDublexNo.Valence = CType(Controls1.Button.eValence.Neutral, Short)
+        Me.rbPrinterDublexNo.Valence = 0
         '
         'rbPrinterDublexYes
         '
@@ -295,7 +295,7 @@ Partial Class Systeminfo
         Me.rbPrinterDublexYes.TextOnlyEditable = False
         Me.rbPrinterDublexYes.ToolTipText = ""
         Me.rbPrinterDublexYes.UseVisualStyleBackColor = True
-        Me.rbPrinterDublexYes.Valence = CType(Controls1.Button.eValence.Neutral, Short)
+        Me.rbPrinterDublexYes.Valence = 0
         '
         'coPrinterPaperSource
         '
@@ -468,10 +468,10 @@ Partial Class Systeminfo
         Me.dfPrinterMaxCopies.BackColor = System.Drawing.SystemColors.Control
         Me.dfPrinterMaxCopies.Code = Nothing
         Me.dfPrinterMaxCopies.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.dfPrinterMaxCopies.DataFieldType = Controls1.DataField.eFieldType.Standard
+        Me.dfPrinterMaxCopies.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
         Me.dfPrinterMaxCopies.Editable = False
         Me.dfPrinterMaxCopies.ErrorProvider = True
-        Me.dfPrinterMaxCopies.FieldType = Controls1.DataField.eFieldType2.NoEntry
+        Me.dfPrinterMaxCopies.FieldType = Controls1.DataField.eFieldType2.Text
         Me.dfPrinterMaxCopies.FitToGrid = False
         Me.dfPrinterMaxCopies.FitToGridSize = New System.Drawing.Point(10, 23)
         Me.dfPrinterMaxCopies.FixLanguage = False
@@ -499,7 +499,7 @@ Partial Class Systeminfo
         Me.dfPrinterMaxCopies.TabStop = False
         Me.dfPrinterMaxCopies.TextOnlyEditable = False
         Me.dfPrinterMaxCopies.ToolTipText = ""
-        Me.dfPrinterMaxCopies.Valence = CType(Controls1.DataField.eValence.Neutral, Short)
+        Me.dfPrinterMaxCopies.Valence = 0
         Me.dfPrinterMaxCopies.Value = ""
         '
         'lbMaxCopies
@@ -531,10 +531,10 @@ Partial Class Systeminfo
         Me.dfPrinterLandscapeAngle.BackColor = System.Drawing.SystemColors.Control
         Me.dfPrinterLandscapeAngle.Code = Nothing
         Me.dfPrinterLandscapeAngle.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.dfPrinterLandscapeAngle.DataFieldType = Controls1.DataField.eFieldType.Standard
+        Me.dfPrinterLandscapeAngle.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
         Me.dfPrinterLandscapeAngle.Editable = False
         Me.dfPrinterLandscapeAngle.ErrorProvider = True
-        Me.dfPrinterLandscapeAngle.FieldType = Controls1.DataField.eFieldType2.NoEntry
+        Me.dfPrinterLandscapeAngle.FieldType = Controls1.DataField.eFieldType2.Text
         Me.dfPrinterLandscapeAngle.FitToGrid = False
         Me.dfPrinterLandscapeAngle.FitToGridSize = New System.Drawing.Point(10, 23)
         Me.dfPrinterLandscapeAngle.FixLanguage = False
@@ -562,7 +562,7 @@ Partial Class Systeminfo
         Me.dfPrinterLandscapeAngle.TabStop = False
         Me.dfPrinterLandscapeAngle.TextOnlyEditable = False
         Me.dfPrinterLandscapeAngle.ToolTipText = ""
-        Me.dfPrinterLandscapeAngle.Valence = CType(Controls1.DataField.eValence.Neutral, Short)
+        Me.dfPrinterLandscapeAngle.Valence = 0
         Me.dfPrinterLandscapeAngle.Value = ""
         '
         'lbPrinterLandscapeAngle
@@ -674,10 +674,10 @@ Partial Class Systeminfo
         Me.dfPrinterConnection.BackColor = System.Drawing.SystemColors.Control
         Me.dfPrinterConnection.Code = Nothing
         Me.dfPrinterConnection.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.dfPrinterConnection.DataFieldType = Controls1.DataField.eFieldType.Standard
+        Me.dfPrinterConnection.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
         Me.dfPrinterConnection.Editable = False
         Me.dfPrinterConnection.ErrorProvider = True
-        Me.dfPrinterConnection.FieldType = Controls1.DataField.eFieldType2.NoEntry
+        Me.dfPrinterConnection.FieldType = Controls1.DataField.eFieldType2.Text
         Me.dfPrinterConnection.FitToGrid = False
         Me.dfPrinterConnection.FitToGridSize = New System.Drawing.Point(10, 23)
         Me.dfPrinterConnection.FixLanguage = False
@@ -705,7 +705,7 @@ Partial Class Systeminfo
         Me.dfPrinterConnection.TabStop = False
         Me.dfPrinterConnection.TextOnlyEditable = False
         Me.dfPrinterConnection.ToolTipText = ""
-        Me.dfPrinterConnection.Valence = CType(Controls1.DataField.eValence.Neutral, Short)
+        Me.dfPrinterConnection.Valence = 0
         Me.dfPrinterConnection.Value = ""
         '
         'lbPrinterConnection
@@ -737,10 +737,10 @@ Partial Class Systeminfo
         Me.dfPrinterToner.BackColor = System.Drawing.SystemColors.Control
         Me.dfPrinterToner.Code = Nothing
         Me.dfPrinterToner.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.dfPrinterToner.DataFieldType = Controls1.DataField.eFieldType.Standard
+        Me.dfPrinterToner.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
         Me.dfPrinterToner.Editable = False
         Me.dfPrinterToner.ErrorProvider = True
-        Me.dfPrinterToner.FieldType = Controls1.DataField.eFieldType2.NoEntry
+        Me.dfPrinterToner.FieldType = Controls1.DataField.eFieldType2.Text
         Me.dfPrinterToner.FitToGrid = False
         Me.dfPrinterToner.FitToGridSize = New System.Drawing.Point(10, 23)
         Me.dfPrinterToner.FixLanguage = False
@@ -768,7 +768,7 @@ Partial Class Systeminfo
         Me.dfPrinterToner.TabStop = False
         Me.dfPrinterToner.TextOnlyEditable = False
         Me.dfPrinterToner.ToolTipText = ""
-        Me.dfPrinterToner.Valence = CType(Controls1.DataField.eValence.Neutral, Short)
+        Me.dfPrinterToner.Valence = 0
         Me.dfPrinterToner.Value = ""
         '
         'lbPrinterToner
@@ -800,10 +800,10 @@ Partial Class Systeminfo
         Me.dfPrinterPaper.BackColor = System.Drawing.SystemColors.Control
         Me.dfPrinterPaper.Code = Nothing
         Me.dfPrinterPaper.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.dfPrinterPaper.DataFieldType = Controls1.DataField.eFieldType.Standard
+        Me.dfPrinterPaper.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
         Me.dfPrinterPaper.Editable = False
         Me.dfPrinterPaper.ErrorProvider = True
-        Me.dfPrinterPaper.FieldType = Controls1.DataField.eFieldType2.NoEntry
+        Me.dfPrinterPaper.FieldType = Controls1.DataField.eFieldType2.Text
         Me.dfPrinterPaper.FitToGrid = False
         Me.dfPrinterPaper.FitToGridSize = New System.Drawing.Point(10, 23)
         Me.dfPrinterPaper.FixLanguage = False
@@ -831,7 +831,7 @@ Partial Class Systeminfo
         Me.dfPrinterPaper.TabStop = False
         Me.dfPrinterPaper.TextOnlyEditable = False
         Me.dfPrinterPaper.ToolTipText = ""
-        Me.dfPrinterPaper.Valence = CType(Controls1.DataField.eValence.Neutral, Short)
+        Me.dfPrinterPaper.Valence = 0
         Me.dfPrinterPaper.Value = ""
         '
         'lbPrinterPaper
@@ -863,10 +863,10 @@ Partial Class Systeminfo
         Me.dfExtendedDetectedErrorState.BackColor = System.Drawing.SystemColors.Control
         Me.dfExtendedDetectedErrorState.Code = Nothing
         Me.dfExtendedDetectedErrorState.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.dfExtendedDetectedErrorState.DataFieldType = Controls1.DataField.eFieldType.Standard
+        Me.dfExtendedDetectedErrorState.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
         Me.dfExtendedDetectedErrorState.Editable = False
         Me.dfExtendedDetectedErrorState.ErrorProvider = True
-        Me.dfExtendedDetectedErrorState.FieldType = Controls1.DataField.eFieldType2.NoEntry
+        Me.dfExtendedDetectedErrorState.FieldType = Controls1.DataField.eFieldType2.Text
         Me.dfExtendedDetectedErrorState.FitToGrid = False
         Me.dfExtendedDetectedErrorState.FitToGridSize = New System.Drawing.Point(10, 23)
         Me.dfExtendedDetectedErrorState.FixLanguage = False
@@ -894,7 +894,7 @@ Partial Class Systeminfo
         Me.dfExtendedDetectedErrorState.TabStop = False
         Me.dfExtendedDetectedErrorState.TextOnlyEditable = False
         Me.dfExtendedDetectedErrorState.ToolTipText = ""
-        Me.dfExtendedDetectedErrorState.Valence = CType(Controls1.DataField.eValence.Neutral, Short)
+        Me.dfExtendedDetectedErrorState.Valence = 0
         Me.dfExtendedDetectedErrorState.Value = ""
         '
         'lbExtendedDetectedErrorState
@@ -926,10 +926,10 @@ Partial Class Systeminfo
         Me.dfExtendedPrinterStatus.BackColor = System.Drawing.SystemColors.Control
         Me.dfExtendedPrinterStatus.Code = Nothing
         Me.dfExtendedPrinterStatus.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.dfExtendedPrinterStatus.DataFieldType = Controls1.DataField.eFieldType.Standard
+        Me.dfExtendedPrinterStatus.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
         Me.dfExtendedPrinterStatus.Editable = False
         Me.dfExtendedPrinterStatus.ErrorProvider = True
-        Me.dfExtendedPrinterStatus.FieldType = Controls1.DataField.eFieldType2.NoEntry
+        Me.dfExtendedPrinterStatus.FieldType = Controls1.DataField.eFieldType2.Text
         Me.dfExtendedPrinterStatus.FitToGrid = False
         Me.dfExtendedPrinterStatus.FitToGridSize = New System.Drawing.Point(10, 23)
         Me.dfExtendedPrinterStatus.FixLanguage = False
@@ -957,7 +957,7 @@ Partial Class Systeminfo
         Me.dfExtendedPrinterStatus.TabStop = False
         Me.dfExtendedPrinterStatus.TextOnlyEditable = False
         Me.dfExtendedPrinterStatus.ToolTipText = ""
-        Me.dfExtendedPrinterStatus.Valence = CType(Controls1.DataField.eValence.Neutral, Short)
+        Me.dfExtendedPrinterStatus.Valence = 0
         Me.dfExtendedPrinterStatus.Value = ""
         '
         'lbExtendedPrinterStatus
@@ -989,10 +989,10 @@ Partial Class Systeminfo
         Me.dfPrinterWorkOffline.BackColor = System.Drawing.SystemColors.Control
         Me.dfPrinterWorkOffline.Code = Nothing
         Me.dfPrinterWorkOffline.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.dfPrinterWorkOffline.DataFieldType = Controls1.DataField.eFieldType.Standard
+        Me.dfPrinterWorkOffline.DataFieldType = Controls1.DataField.eFieldType.NORMAL_FIELD
         Me.dfPrinterWorkOffline.Editable = False
         Me.dfPrinterWorkOffline.ErrorProvider = True
-        Me.dfPrinterWorkOffline.FieldType = Controls1.DataField.eFieldType2.NoEntry
+        Me.dfPrinterWorkOffline.FieldType = Controls1.DataField.eFieldType2.Text
         Me.dfPrinterWorkOffline.FitToGrid = False
         Me.dfPrinterWorkOffline.FitToGridSize = New System.Drawing.Point(10, 23)
         Me.dfPrinterWorkOffline.FixLanguage = False

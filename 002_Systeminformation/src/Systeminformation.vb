@@ -18,8 +18,6 @@ Imports Systeminformation.Functions2
 Partial Public Class Systeminfo
     Inherits System.Windows.Forms.Form
 
-    Const WM_DEVICECHANGE = &H219
-
     'Überwacht windows nachrichten
     <SecurityPermission(SecurityAction.LinkDemand, Flags:=SecurityPermissionFlag.UnmanagedCode), _
      SecurityPermission(SecurityAction.InheritanceDemand, Flags:=SecurityPermissionFlag.UnmanagedCode)> _
