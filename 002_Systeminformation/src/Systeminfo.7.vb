@@ -162,7 +162,7 @@ Partial Public Class Systeminfo
     ''' SelectedIndexChanged, so bChange is cleared first to stop them echoing back. It is set again
     ''' after the Catch, so a short list or an index of -1 still releases the guard.
     ''' </summary>
-    Private Sub coProcessorName_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub coProcessorName_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles coProcessorName.SelectedIndexChanged
 
         If bChange Then
 
@@ -183,7 +183,7 @@ Partial Public Class Systeminfo
 #End Region
 
 #Region "coProcessorId_SelectedIndexChanged"
-    Private Sub coProcessorId_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub coProcessorId_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles coProcessorId.SelectedIndexChanged
 
         If bChange Then
 
@@ -204,7 +204,7 @@ Partial Public Class Systeminfo
 #End Region
 
 #Region "coProcessorDescription_SelectedIndexChanged"
-    Private Sub coProcessorDescription_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub coProcessorDescription_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles coProcessorDescription.SelectedIndexChanged
 
         If bChange Then
 
@@ -226,7 +226,7 @@ Partial Public Class Systeminfo
 #End Region
 
 #Region "coProcessorManufacturer_SelectedIndexChanged"
-    Private Sub coProcessorManufacturer_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub coProcessorManufacturer_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles coProcessorManufacturer.SelectedIndexChanged
 
         If bChange Then
 
@@ -247,7 +247,7 @@ Partial Public Class Systeminfo
 #End Region
 
 #Region "coSocketDesignation_SelectedIndexChanged"
-    Private Sub coSocketDesignation_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub coSocketDesignation_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles coSocketDesignation.SelectedIndexChanged
 
         If bChange Then
 
@@ -269,7 +269,7 @@ Partial Public Class Systeminfo
 #End Region
 
 #Region "coMaxClockSpeed_SelectedIndexChanged"
-    Private Sub coMaxClockSpeed_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub coMaxClockSpeed_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles coMaxClockSpeed.SelectedIndexChanged
 
         If bChange Then
 
@@ -290,7 +290,7 @@ Partial Public Class Systeminfo
 #End Region
 
 #Region "coCurrentClockSpeed_SelectedIndexChanged"
-    Private Sub coCurrentClockSpeed_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub coCurrentClockSpeed_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles coCurrentClockSpeed.SelectedIndexChanged
 
         If bChange Then
 
@@ -413,7 +413,7 @@ Partial Public Class Systeminfo
 #End Region
 
 #Region "BeendenToolStripMenuItem_Click"
-    Private Sub BeendenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BeendenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuClose.Click
 
         Close()
 
@@ -441,7 +441,7 @@ Partial Public Class Systeminfo
 #End Region
 
 #Region "ÜberToolStripMenuItem_Click"
-    Private Sub ÜberToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ÜberToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuAbout.Click
 
         ' The About dialog is modal and is disposed when it closes.
         Using a As New About(sLicense, False, nVersion)
@@ -452,7 +452,7 @@ Partial Public Class Systeminfo
 #End Region
 
 #Region "ExtrasToolStripMenuItem_Click"
-    Private Sub ExtrasToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ExtrasToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuScreenshot.Click
 
         ' Bild speichern
         ofdSave.Filter = "PNG (*.png)|*.png|BMP (*.bmp)|*.bmp|JPG (*.jpg)|*.jpg"

@@ -425,7 +425,7 @@ Partial Public Class Systeminfo
         Return sText.Trim
     End Function
 
-    Private Sub coCInstalled_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub coCInstalled_SelectedIndexChanged(sender As Object, e As EventArgs) Handles coCInstalled.SelectedIndexChanged
         'Combobox Install Information
         Try
             If bCulture = True Then
