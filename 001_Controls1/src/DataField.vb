@@ -1231,9 +1231,9 @@ Public Class DataField
             Case eFieldType.DATE_FIELD, eFieldType.DATE_NOW_FIELD
                 Try
                     ' Text shows dd.MM.yyyy while sValue gets yyyy-MM-dd; empty Text clears sValue
-                    ' and the error.
+                    ' and the error; unreadable Text gets the format hint.
                     Dim sD As String = String2DateString(Me.Text)
-                    If String.IsNullOrEmpty(Me.Text) Then
+                    If String.IsNullOrEmpty(sD) Then
                         If bErrorProvider Then
                             If Not String.IsNullOrEmpty(Me.Text) Then
                                 errpError.SetError(Me, "dd.MM.yyyy")
@@ -1491,7 +1491,7 @@ Public Class DataField
                         If nPosition > 0 Then
                             Select Case sMask.Substring(nPosition - 1, 1)
                                 Case "#", "%", "&"
-                                    If nPosition - 1 > 0 And nPosition <= sMask.Length Then
+                                    If nPosition - 1 >= 0 And nPosition <= sMask.Length Then
                                         asText(nPosition - 1) = CChar(sMask.Substring(nPosition - 1, 1))
                                     End If
                                 Case Else
@@ -1511,7 +1511,7 @@ Public Class DataField
                         If nPosition < sMask.Length Then
                             Select Case sMask.Substring(nPosition, 1)
                                 Case "#", "%", "&"
-                                    If nPosition > 0 And nPosition <= sMask.Length Then
+                                    If nPosition >= 0 And nPosition <= sMask.Length Then
                                         asText(nPosition) = CChar(sMask.Substring(nPosition, 1))
                                     End If
                                 Case Else

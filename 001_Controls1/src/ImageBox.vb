@@ -613,11 +613,11 @@ Public Class ImageBox
 
 #Region "Invert, Grayscale, Dithering"
     Sub FilterInvert()
-        picImageBox.Image = InvertBitmap(CType(picImage, Bitmap))
+        picImageBox.Image = InvertBitmap(CType(picImage.Clone(), Bitmap))
     End Sub
 
     Sub FilterGrayscale()
-        picImageBox.Image = GrayscaleBitmap(CType(picImage, Bitmap))
+        picImageBox.Image = GrayscaleBitmap(CType(picImage.Clone(), Bitmap))
     End Sub
 
     Sub FilterDitheringGauss()
@@ -1799,6 +1799,7 @@ Public Class ImageBox
         Dim bitVal As Byte
         For y As Integer = 0 To picBitmap.Height - 1
             ' For each pixel in the Y direction 
+            index = y * bmData.Stride
             For x As Integer = 0 To (picBitmap.Width * 3) - 1
                 ' For each pixel in the X direction 
                 ' Invert the pixel and write it back to memory 
@@ -2277,6 +2278,8 @@ Public Class ImageBox
                                         If (Integer.TryParse(sWerte.Trim(), nWert)) Then
                                             Dim nFarbe = CByte(sWerte.Trim())
 
+                                            nColor(nPosbyte) = CByte(sWerte.Trim())
+                                            nPosbyte += 1
                                             If (nPosbyte = 3) Then
                                                 nPosbyte = 0
                                                 If (nPosc <= nFileLength) Then
@@ -2290,9 +2293,6 @@ Public Class ImageBox
                                                 End If
 
                                             End If
-
-                                            nColor(nPosbyte) = CByte(sWerte.Trim())
-                                            nPosbyte += 1
                                         End If
                                     Next
                                 End While

@@ -217,7 +217,7 @@ Partial Public Class TreeView
                     ToggleNode(TopNode, True)
                 End If
                 aoSelectedNodes.Clear()
-                aoSelectedNodes.Add(SelectedNode)
+                If SelectedNode IsNot Nothing Then aoSelectedNodes.Add(SelectedNode)
             End If
             bMultiselect = value
         End Set
