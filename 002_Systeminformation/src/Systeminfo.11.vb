@@ -548,7 +548,7 @@ Partial Public Class Systeminfo
                 Case 15
                     dfExtendedDetectedErrorState.Text = "Server nicht bekannt"
                 Case Else
-                    dfExtendedPrinterStatus.Text = "Fehlernummer nicht vergeben"
+                    dfExtendedDetectedErrorState.Text = "Fehlernummer nicht vergeben"
             End Select
 
             ' Printer Network or Local
