@@ -19,8 +19,8 @@ Public Class ToggleSwitch
         MyBase.OnPaint(e)
         ' The track covers the check glyph at the left edge, 13 px high like the glyph.
         Dim nTop As Integer = (Me.Height - 13) \ 2
-        Using oTrack As New SolidBrush(If(Me.Checked, Color.SeaGreen, Color.Gray)), oKnob As New SolidBrush(Color.White)
-            e.Graphics.FillRectangle(New SolidBrush(Me.BackColor), 0, nTop, 15, 13)
+        Using oBack As New SolidBrush(Me.BackColor), oTrack As New SolidBrush(If(Me.Checked, Color.SeaGreen, Color.Gray)), oKnob As New SolidBrush(Color.White)
+            e.Graphics.FillRectangle(oBack, 0, nTop, 15, 13)
             e.Graphics.FillRectangle(oTrack, 0, nTop + 2, 15, 9)
             e.Graphics.FillEllipse(oKnob, If(Me.Checked, 5, 0), nTop + 1, 10, 10)
         End Using
