@@ -27,23 +27,23 @@ Public Class ExampleForm
         Dim nTop As Integer = 10
         Dim nLeft As Integer = 410
         For Each oControl As Control In New Control() {
-                New Controls1.Label With {.Text = "Label"},
-                New Controls1.DataField With {.Text = "DataField"},
-                New Controls1.ComboBox With {.Text = "ComboBox"},
-                New Controls1.CheckBox With {.Text = "CheckBox"},
-                New Controls1.RadioButton With {.Text = "RadioButton"},
-                New Controls1.ToggleSwitch With {.Text = "ToggleSwitch"},
-                New Controls1.PushButton With {.Text = "PushButton"},
-                New Controls1.NumericUpDown,
-                New Controls1.DateTimePicker,
-                New Controls1.MaskedTextBox,
-                New Controls1.ListBox,
-                New Controls1.CheckedListBox,
-                New Controls1.TreeView,
-                New Controls1.TabControl,
-                New Controls1.DataGridView,
-                New Controls1.ImageBox,
-                New Controls1.RichTextBoxPrintCtrl}
+                New Controls1.Label With {.Name = "Label1", .Text = "Label"},
+                New Controls1.DataField With {.Name = "DataField1", .Text = "DataField"},
+                New Controls1.ComboBox With {.Name = "ComboBox1", .Text = "ComboBox"},
+                New Controls1.CheckBox With {.Name = "CheckBox1", .Text = "CheckBox"},
+                New Controls1.RadioButton With {.Name = "RadioButton1", .Text = "RadioButton"},
+                New Controls1.ToggleSwitch With {.Name = "ToggleSwitch1", .Text = "ToggleSwitch"},
+                New Controls1.PushButton With {.Name = "PushButton1", .Text = "PushButton"},
+                New Controls1.NumericUpDown With {.Name = "NumericUpDown1"},
+                New Controls1.DateTimePicker With {.Name = "DateTimePicker1"},
+                New Controls1.MaskedTextBox With {.Name = "MaskedTextBox1"},
+                New Controls1.ListBox With {.Name = "ListBox1"},
+                New Controls1.CheckedListBox With {.Name = "CheckedListBox1"},
+                New Controls1.TreeView With {.Name = "TreeView1"},
+                New Controls1.TabControl With {.Name = "TabControl1"},
+                New Controls1.DataGridView With {.Name = "DataGridView1"},
+                New Controls1.ImageBox With {.Name = "ImageBox1"},
+                New Controls1.RichTextBoxPrintCtrl With {.Name = "RichTextBoxPrintCtrl1"}}
             If oControl.Height > 60 Then oControl.Height = 60
             If nTop + oControl.Height > 540 Then nTop = 10 : nLeft += 240
             oControl.Location = New Point(nLeft, nTop)
@@ -51,7 +51,7 @@ Public Class ExampleForm
             Controls.Add(oControl)
             nTop += oControl.Height + 4
         Next
-        Controls.Add(New Controls1.Statusbar With {.Dock = DockStyle.Bottom})
+        Controls.Add(New Controls1.Statusbar With {.Name = "Statusbar1", .Dock = DockStyle.Bottom})
     End Sub
 
 End Class

@@ -51,6 +51,8 @@ Public Class CopyPasteControls
                         sRTF = oControlStorage.PropertyList(Property_Renamed.Name).ToString
                     ElseIf Property_Renamed.Name = "Image" Then
                         oBitmap = CType(New System.Drawing.ImageConverter().ConvertFrom(Convert.FromBase64String(oControlStorage.PropertyList(Property_Renamed.Name).ToString)), Image)
+                    ElseIf Property_Renamed.Name = "Bitmap" OrElse Property_Renamed.Name = "Original" Then
+                        Property_Renamed.SetValue(oControl, CType(New System.Drawing.ImageConverter().ConvertFrom(Convert.FromBase64String(oControlStorage.PropertyList(Property_Renamed.Name).ToString)), Bitmap))
                     Else
                         If Property_Renamed.Name = "Editable" Then
                             bEnableCopyControl = CBool(oControlStorage.PropertyList(Property_Renamed.Name).ToString)

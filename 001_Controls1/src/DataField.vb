@@ -1544,8 +1544,8 @@ Public Class DataField
             If Not String.IsNullOrEmpty(sMask) Then
                 nPosition = Me.SelectionStart
                 If nPosition < sMask.Length Then
-                    ' The key is written into asText at the caret, and KeyUp overwrites the
-                    ' TextBox's own insert. asText comes from the KeyDown of the same keystroke.
+                    ' The key is written into asText at the caret, and KeyUp writes asText back
+                    ' to Text. asText comes from the KeyDown of the same keystroke.
                     Select Case sMask.Substring(nPosition, 1)
                         Case "#"
                             If Char.IsLetter(e.KeyChar) Then
@@ -1610,12 +1610,18 @@ Public Class DataField
 
                     End Select
                 End If
-' Reached after every mask key; bSpecialKey is set only by Backspace in KeyDown.
+' Reached after every mask key; bSpecialKey is set only by Backspace in KeyDown. A typed key
+' never goes into the TextBox itself: an accepted one moves the caret to the next input slot in
+' nPosition, one that does not fit leaves it where it is.
 LastStepMask:
                 If bSpecialKey Then
                     bSpecialKey = False
                     Me.SelectionStart = nPosition - 1
                     Me.SelectionLength = 0
+                ElseIf Not Char.IsControl(e.KeyChar) Then
+                    Me.SelectionStart = nPosition
+                    Me.SelectionLength = 0
+                    e.Handled = True
                 End If
             End If
         End If
@@ -1643,7 +1649,7 @@ LastStepMask:
                 Else
                     nPosition = Me.SelectionStart
                     ' Text is rebuilt from asText, cut to the mask length, and the caret stays
-                    ' where the TextBox left it.
+                    ' where KeyPress or the TextBox left it.
                     Me.Text = New String(asText).Substring(0, sMask.Length)
                     Me.SelectionStart = nPosition
                     Me.SelectionLength = 0

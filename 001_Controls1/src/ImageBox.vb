@@ -1897,10 +1897,8 @@ Public Class ImageBox
         '___________________ fertig ;-) ___________________
         DitheringGauss = BildMatrix
     End Function
-    ''' <summary>
-    ''' Sets the cell to black (0) or white (255) at the threshold 128 and passes the error on to
-    ''' the cells not yet visited: 7/16 right, 3/16 below left, 5/16 below, 1/16 below right.
-    ''' </summary>
+    '  Setzt den Punkt an der Schwelle 128 auf schwarz (0) oder weiss (255) und verteilt den Fehler
+    '  auf die noch offenen Punkte: 7/16 rechts, 3/16 links unten, 5/16 unten, 1/16 rechts unten
     Private Sub DitheringBerechnen(ByVal y As Integer, ByVal x As Integer)
         Dim nOld As Integer = DitheringArray(y, x)
         Dim nNew As Integer = If(nOld < 128, 0, 255)

@@ -15,6 +15,12 @@ Public Class ToggleSwitch
         Me.ThreeState = False
     End Sub
 
+    Protected Overrides Sub OnMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
+        MyBase.OnMouseDown(e)
+        ' CheckBox's settings dialog switches ThreeState on; a switch keeps two states.
+        Me.ThreeState = False
+    End Sub
+
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaint(e)
         ' The track covers the check glyph at the left edge, 13 px high like the glyph.

@@ -50,14 +50,19 @@ Public Class ControlTests
     End Sub
 
     ''' <summary>
-    ''' Job 5: a CheckBox from the design menu has three states, the ToggleSwitch two, drawn as a
-    ''' knob left on grey or right on green; a new RadioButton joins its sibling's group.
+    ''' Job 5: a CheckBox from the design menu has three states, the ToggleSwitch two (after its
+    ''' settings dialog too), drawn as a knob left on grey or right on green; a new RadioButton
+    ''' joins its sibling's group.
     ''' </summary>
     <Fact>
     Public Sub CheckBoxToggleSwitchAndRadioButtonStates()
         Using oForm = Ui.NewForm()
             Dim oCheck As New Controls1.CheckBox(oForm) With {.Editable = False}
-            Dim oSwitch As New Controls1.ToggleSwitch(oForm) With {.Editable = False, .Text = "Schalter", .Location = New Point(0, 50)}
+            Dim oSwitch As New Controls1.ToggleSwitch(oForm) With {.Text = "Schalter", .Location = New Point(0, 50)}
+            Using Ui.OnDialog(Of Controls1.PropertyViewer)(Sub(p) Return)
+                Ui.Mouse(oSwitch, "OnMouseDown", MouseButtons.Right, 5, 5)
+            End Using
+            oSwitch.Editable = False
             Dim aCheck As New List(Of CheckState), aSwitch As New List(Of CheckState)
             For i = 1 To 3
                 Ui.Raise(oCheck, "OnClick", EventArgs.Empty) : aCheck.Add(oCheck.CheckState)

@@ -38,9 +38,12 @@ Public Class CopyPasteTests
         End Using
     End Sub
 
-    ''' <summary>A pasted PushButton keeps its image, which ControlStorage carries as Base64.</summary>
+    ''' <summary>
+    ''' A pasted PushButton keeps its image, and the ImageBox in a pasted Panel its Bitmap and
+    ''' Original, which ControlStorage carries as Base64.
+    ''' </summary>
     <Fact>
-    Public Sub PushButtonImageSurvives()
+    Public Sub ImagesSurvive()
         Using oForm = Ui.NewForm()
             Dim oButton As New Controls1.PushButton(oForm) With {.Text = "OK"}
             Dim oImage As New Bitmap(6, 5)
@@ -51,6 +54,15 @@ Public Class CopyPasteTests
             Dim oCopyImage = Assert.IsAssignableFrom(Of Bitmap)(oCopy.Image)
             Assert.Equal(oImage.Size, oCopyImage.Size)
             Assert.Equal(Color.Red.ToArgb, oCopyImage.GetPixel(2, 3).ToArgb)
+
+            Dim oPanel As New Controls1.Panel(oForm) With {.Location = New Point(200, 0)}
+            Dim oBox As New Controls1.ImageBox(oPanel)
+            oBox.Bitmap = oImage
+            Dim oBoxCopy = RoundTrip(oPanel, oForm).Controls.OfType(Of Controls1.ImageBox).Single()
+            For Each oCopyBitmap In {oBoxCopy.Original, oBoxCopy.Bitmap}
+                Assert.Equal(oImage.Size, oCopyBitmap.Size)
+                Assert.Equal(Color.Red.ToArgb, oCopyBitmap.GetPixel(2, 3).ToArgb)
+            Next
         End Using
     End Sub
 

@@ -139,9 +139,9 @@ Public Class DataFieldTests
     End Sub
 
     ''' <summary>
-    ''' A mask field shows its mask; '%' takes a digit, '#' a letter (cased by SubMask), other
-    ''' characters are kept; a key that does not fit its slot is dropped; Backspace puts the mask
-    ''' character back.
+    ''' A mask field shows its mask; typed from the start, '%' takes a digit, '#' a letter (cased by
+    ''' SubMask), the caret steps over other characters; a key that does not fit its slot is
+    ''' dropped; Backspace puts the mask character back.
     ''' </summary>
     <Fact>
     Public Sub MaskAcceptsOnlyWhatEachSlotAllows()
@@ -151,12 +151,11 @@ Public Class DataFieldTests
             oField.Mask = "%%-##"
             Assert.Equal("%%-##", oField.Text)
             Assert.Equal(6, oField.MaxLength)
-            For Each aKey In {({0, "1"}), ({1, "x"}), ({1, "2"}), ({3, "a"}), ({4, "5"}), ({4, "b"})}
-                oField.SelectionStart = CInt(aKey(0))
-                Ui.Press(oField, Keys.None, CStr(aKey(1)))
+            oField.SelectionStart = 0
+            For Each sKey In {"1", "x", "2", "a", "b"}
+                Ui.Press(oField, Keys.None, sKey)
             Next
             Assert.Equal("12-Ab", oField.Value)
-            oField.SelectionStart = 5
             Ui.Press(oField, Keys.Back, ChrW(8))
             Assert.Equal("12-A#", oField.Text)
             oField.SelectionStart = 1
