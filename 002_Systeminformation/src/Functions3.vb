@@ -321,7 +321,9 @@ Public Class Functions3
                 tVideoController.sDriverDate = CimDate(oRow(3))
                 tVideoController.sVideoProcessor = ToText(oRow(4))
                 tVideoController.sAdapterDACType = ToText(oRow(5))
+                ' The callers convert the size with CULng, so an adapter without a known size gives "0".
                 tVideoController.sAdapterRAM = ToText(oRow(6))
+                If tVideoController.sAdapterRAM = "" Then tVideoController.sAdapterRAM = "0"
                 tVideoController.sVideoMemoryType = ToText(oRow(7))
                 tVideoController.sVideoModeDescription = ToText(oRow(8))
                 tVideoController.sVideoArchitecture = ToText(oRow(9))

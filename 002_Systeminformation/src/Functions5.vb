@@ -768,8 +768,8 @@ Public Class Functions5
         bi.AppendLine("--------------------------------------------------")
         Dim tVideoController As Functions3.tVideoControllerParam
         Try
-            ' One failing adapter, for example one whose empty sAdapterRAM cannot be converted
-            ' by CULng, stops the remaining adapters but keeps the lines already written.
+            ' One failing adapter stops the remaining adapters but keeps the lines already
+            ' written. An adapter without a known RAM size comes with "0".
             For Each tVideoController In Functions3.GetVideoControllerParam()
                 bi.AppendLine("Name : " & tVideoController.sName)
                 bi.AppendLine("Adapter Compatibility : " & tVideoController.sAdapterCompatibility)

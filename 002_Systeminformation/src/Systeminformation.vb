@@ -54,8 +54,8 @@ Partial Public Class Systeminfo
             dfDriverDate1.Text = List.sDriverDate
             dfVideoProcessor1.Text = List.sVideoProcessor
             dfAdapterDACType1.Text = List.sAdapterDACType
-            ' CULng throws on an empty or non-numeric RAM string. The rest of this Try block is
-            ' then skipped.
+            ' An unknown RAM size comes as "0". CULng throws on a non-numeric RAM string, and
+            ' the rest of this Try block is then skipped.
             dfAdapterRAM1.Text = DiskSizeI(CULng(List.sAdapterRAM))
 
             dfVideoMemoryType1.Text = List.sVideoMemoryType

@@ -72,7 +72,6 @@ Friend Module ComputerRows
 
         If Not Directory.Exists(DMI) Then Return lRows
         tRow("Manufacturer") = ReadText(DMI & "board_vendor")
-        tRow("Product") = ReadText(DMI & "board_name")
         lRows.Add(tRow)
 
         Return lRows

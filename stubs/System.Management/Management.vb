@@ -23,10 +23,6 @@ Public Class ManagementObjectSearcher
         sQuery = oQuery.sQuery
     End Sub
 
-    Public Sub New(sQueryString As String)
-        sQuery = sQueryString
-    End Sub
-
     Public Function [Get]() As ManagementObjectCollection
         Return New ManagementObjectCollection(Wql.Run(sQuery))
     End Function
@@ -43,12 +39,6 @@ Public Class ManagementObjectCollection
     Friend Sub New(lItems As List(Of ManagementObject))
         lObjects = lItems
     End Sub
-
-    Public ReadOnly Property Count As Integer
-        Get
-            Return lObjects.Count
-        End Get
-    End Property
 
     Public Function GetEnumerator() As IEnumerator(Of ManagementObject) Implements IEnumerable(Of ManagementObject).GetEnumerator
         Return lObjects.GetEnumerator()
@@ -124,14 +114,12 @@ Friend Module Wql
 
     ' WQL compares strings without regard to case; a quoted value may escape ' and \ with \.
     Private Function IsEqual(oValue As Object, sLiteral As String) As Boolean
-        Dim bFlag As Boolean
         Dim nLiteral, nValue As Decimal
 
         If oValue Is Nothing Then Return False
         If sLiteral.StartsWith("'") Then
             Return String.Equals(oValue.ToString(), Regex.Replace(sLiteral.Substring(1, sLiteral.Length - 2), "\\(.)", "$1"), StringComparison.OrdinalIgnoreCase)
         End If
-        If Boolean.TryParse(sLiteral, bFlag) Then Return TypeOf oValue Is Boolean AndAlso CBool(oValue) = bFlag
 
         Return Decimal.TryParse(sLiteral, NumberStyles.Float, CultureInfo.InvariantCulture, nLiteral) AndAlso
             Decimal.TryParse(Convert.ToString(oValue, CultureInfo.InvariantCulture), NumberStyles.Float, CultureInfo.InvariantCulture, nValue) AndAlso

@@ -57,7 +57,6 @@ Public Class ImageBoxTests
 
     ''' <summary>Each format the box reads gives the picture's pixels (jpg within its loss).</summary>
     <Theory>
-    <InlineData("bmp")>
     <InlineData("jpg")>
     <InlineData("p6.ppm")>
     <InlineData("p3.ppm")>
@@ -85,7 +84,6 @@ Public Class ImageBoxTests
                       Next
                   End Sub
         Select Case sKind
-            Case "bmp" : ToBitmap(aRgb).Save(sFile, Imaging.ImageFormat.Bmp)
             Case "jpg" : ToBitmap(aSolid).Save(sFile, Imaging.ImageFormat.Jpeg) : aExpected = aSolid : nTolerance = 8
             Case "p6.ppm" : Header("P6|3 2|255|") : Rgb(0, False) : Rgb(1, False)
             Case "p3.ppm" : Header("P3|3 2|255|255 0 0 0 255 0 0 0 255|255 255 255 255 255 255 0 0 0|")

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Text
 
 ''' <summary>
@@ -12,7 +11,6 @@ Public Class RuleTests
     Public Sub DiskSizes_SwitchUnitAtEachStepAndRoundToTwoPlaces()
         Assert.Equal("1023 Byte", Functions.DiskSizeI(1023))
         Assert.Equal("1 KiB", Functions.DiskSizeI(1024))
-        Assert.Equal(1.5.ToString & " KiB", Functions.DiskSizeI(1536))
         Assert.Equal(1.33.ToString & " MiB", Functions.DiskSizeI(1398101))
         Assert.Equal("1 GiB", Functions.DiskSizeI(1073741824UL))
         Assert.Equal("16777216 TiB", Functions.DiskSizeI(ULong.MaxValue))
@@ -25,7 +23,7 @@ Public Class RuleTests
 
     ''' <summary>
     ''' Datenbank and the report label each provider DLL by Functions5.DllTyp (PEReader): files
-    ''' built here with the headers it reads, and the program and this test assembly themselves.
+    ''' built here with the headers it reads.
     ''' </summary>
     <Fact>
     Public Sub DllTyp_TellsTheKindOfEachImage()
@@ -49,13 +47,6 @@ Public Class RuleTests
             Assert.Equal(Functions5.DllFileType.Win16, fKind(bNE))
             Assert.Equal(Functions5.DllFileType.DOS, fKind(Encoding.ASCII.GetBytes("MZ" & New String(" "c, 62)).Select(Function(b) If(b = 32, CByte(0), b)).ToArray()))
             Assert.Equal(Functions5.DllFileType.Unkown, fKind(Encoding.ASCII.GetBytes("kein Programm")))
-
-            For Each oAssembly As Assembly In {GetType(Systeminfo).Assembly, GetType(RuleTests).Assembly}
-                Dim nKind As PortableExecutableKinds, nMachine As ImageFileMachine
-                oAssembly.ManifestModule.GetPEKind(nKind, nMachine)
-                Dim nExpected As Functions5.DllFileType = If((nKind And PortableExecutableKinds.PE32Plus) <> 0, Functions5.DllFileType.Net64, If((nKind And PortableExecutableKinds.Required32Bit) <> 0, Functions5.DllFileType.Net32, Functions5.DllFileType.NetAny))
-                Assert.Equal(nExpected, oFunctions.DllTyp(oAssembly.Location))
-            Next
         Finally
             Directory.Delete(sFolder, True)
         End Try

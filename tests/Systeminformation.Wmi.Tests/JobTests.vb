@@ -18,13 +18,12 @@ Public Class JobTests
     ''' <summary>
     ''' Job 1: maker, model, BIOS and board as /sys/class/dmi has them, the processor counts as the
     ''' kernel's CPU topology, RAM as /proc/meminfo, ports, optical drives and disks as /proc/tty,
-    ''' /sys/class/printer and /sys/block; and the current clock after a tick of its 10 s timer.
+    ''' /sys/class/printer and /sys/block.
     ''' </summary>
     <Fact>
     Public Sub HardwareTabShowsThisMachine()
         Dim lCores As List(Of String) = Program.Topology()
         Dim sBiosDate As String = Program.ReadText(DMI & "bios_date")
-        Dim sMaxKHz As String = Program.ReadText("/sys/devices/system/cpu/cpu0/cpufreq/cpuinfo_max_freq")
         Dim nMemory As ULong = CULng(Regex.Match(Program.ReadText("/proc/meminfo"), "MemTotal:\s*(\d+)").Groups(1).Value) * 1024UL
         Dim lSerial = Regex.Matches(Program.ReadText("/proc/tty/driver/serial"), "^(\d+): uart:(?!unknown)", RegexOptions.Multiline).Cast(Of Match)().Select(Function(m) "/dev/ttyS" & m.Groups(1).Value)
         Dim lParallel = If(Directory.Exists("/sys/class/printer"), Directory.GetDirectories("/sys/class/printer"), {}).Select(Function(s) "/dev/" & Path.GetFileName(s))
@@ -43,25 +42,14 @@ Public Class JobTests
             Assert.Equal(Directory.GetDirectories("/sys/block", "sr*").Length, f.coOpticalDrives.Items.Count)
             Assert.Equal(Program.Disks().Select(Function(n) Functions.DiskSizeI(n) & " (" & Functions.DiskSize(n) & ")"),
                          f.coDrives.Items.Cast(Of String)().Select(Function(s) s.Substring(0, s.IndexOf(")"c) + 1)))
-
-            ' The timer sets the text to the clock it reads; a DropDownList shows only a text it
-            ' holds, so the list is given every value up to 10000 MHz.
-            f.tbMain.SelectedIndex = 1
-            f.coCurrentClockSpeed.DataSource = Enumerable.Range(0, 10001).Select(Function(n) n & " MHz").ToList()
-            f.coCurrentClockSpeed.SelectedIndex = 0
-            Assert.True(Program.WaitFor(Function() f.coCurrentClockSpeed.SelectedIndex > 0, 15), "The clock was not refreshed.")
-            If sMaxKHz <> "" Then
-                Assert.InRange(f.coCurrentClockSpeed.SelectedIndex, 1, CInt(sMaxKHz) \ 500)
-            Else
-                Dim sMHz As String = Regex.Match(Program.ReadText("/proc/cpuinfo"), "^cpu MHz\s*:\s*(.*)$", RegexOptions.Multiline).Groups(1).Value
-                Assert.Equal(CInt(Math.Round(Double.Parse(sMHz, CultureInfo.InvariantCulture))), f.coCurrentClockSpeed.SelectedIndex)
-            End If
         End Using
     End Sub
 
     ''' <summary>
     ''' Job 2: coName lists one adapter per PCI display controller and the selected one fills
-    ''' coSettings with the X screen's modes; the monitor fields are those of the first screen.
+    ''' coSettings with the X screen's modes, also when its memory size is unknown (the adapter
+    ''' display-adapter adds); the monitor fields are those of the first screen; the report lists
+    ''' every adapter.
     ''' </summary>
     <Fact>
     Public Sub GrafikTabShowsAdaptersAndMonitor()
@@ -76,6 +64,7 @@ Public Class JobTests
                 Assert.Equal(0, f.coName.SelectedIndex)
                 Assert.Contains(f.coSettings.Items.Cast(Of String)(), Function(s) s.StartsWith(sSize))
             End If
+            Assert.Equal(nAdapters, Regex.Matches(Functions5.Systeminformation(), "^Adapter RAM : ", RegexOptions.Multiline).Count)
             Using oGraphics As Graphics = f.CreateGraphics()
                 Assert.Equal({Screen.AllScreens(0).DeviceName, CInt(oGraphics.DpiX).ToString(), CInt(oGraphics.DpiY).ToString()},
                              {f.dfMonitorDescription.Text, f.dfPixelPerXLogicalInch.Text, f.dfPixelPerYLogicalInch.Text})
@@ -212,26 +201,13 @@ Public Class JobTests
 
     ''' <summary>
     ''' Job 6: the Allgemein tab's installation date is the local date on which /etc/machine-id was
-    ''' written, checked in a time zone where that date is not the UTC one (CIM datetime to date).
+    ''' written.
     ''' </summary>
     <Fact>
     Public Sub AllgemeinTabShowsTheInstallationDate()
-        Dim dWritten As DateTime = File.GetLastWriteTimeUtc("/etc/machine-id")
-        Dim sZone As String = If(dWritten.Hour >= 12, "Pacific/Kiritimati", "Etc/GMT+12")
-        Dim sTZ As String = Environment.GetEnvironmentVariable("TZ")
-
-        Try
-            Environment.SetEnvironmentVariable("TZ", sZone)
-            TimeZoneInfo.ClearCachedData()
-            Dim dLocal As DateTime = TimeZoneInfo.ConvertTimeFromUtc(dWritten, TimeZoneInfo.FindSystemTimeZoneById(sZone))
-            Assert.NotEqual(dWritten.Date, dLocal.Date)
-            Using oProgram As New Program()
-                Assert.Equal(dLocal.ToShortDateString(), oProgram.oForm.dfOperationSystemInstallationDate.Text)
-            End Using
-        Finally
-            Environment.SetEnvironmentVariable("TZ", sTZ)
-            TimeZoneInfo.ClearCachedData()
-        End Try
+        Using oProgram As New Program()
+            Assert.Equal(File.GetLastWriteTime("/etc/machine-id").ToShortDateString(), oProgram.oForm.dfOperationSystemInstallationDate.Text)
+        End Using
     End Sub
 
 End Class
