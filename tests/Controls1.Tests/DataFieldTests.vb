@@ -156,11 +156,12 @@ Public Class DataFieldTests
                 Ui.Press(oField, Keys.None, sKey)
             Next
             Assert.Equal("12-Ab", oField.Value)
-            Ui.Press(oField, Keys.Back, ChrW(8))
-            Assert.Equal("12-A#", oField.Text)
+            Ui.Type(oField, Keys.Back, ChrW(8))
+            Ui.Type(oField, Keys.Back, ChrW(8))
+            Assert.Equal("12-##", oField.Text)
             oField.SelectionStart = 1
             Ui.Press(oField, Keys.Back, ChrW(8))
-            Assert.Equal("%2-A#", oField.Text)
+            Assert.Equal("%2-##", oField.Text)
         End Using
     End Sub
 

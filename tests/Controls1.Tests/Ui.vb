@@ -48,6 +48,14 @@ Public Class Ui
         Raise(oControl, "OnKeyUp", New KeyEventArgs(nKey))
     End Sub
 
+    ''' <summary>A key stroke as the window procedure gets it (WM_KEYDOWN, WM_CHAR, WM_KEYUP), so the control's own key handling runs too.</summary>
+    Public Shared Sub Type(ByVal oControl As Control, ByVal nKey As Keys, ByVal sChar As String)
+        Dim oWndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic)
+        For Each oMessage In {Message.Create(oControl.Handle, &H100, New IntPtr(nKey), IntPtr.Zero), Message.Create(oControl.Handle, &H102, New IntPtr(AscW(sChar)), IntPtr.Zero), Message.Create(oControl.Handle, &H101, New IntPtr(nKey), IntPtr.Zero)}
+            oWndProc.Invoke(oControl, {oMessage})
+        Next
+    End Sub
+
     ''' <summary>
     ''' Starts a timer that waits for a form of type T, hands it to oAction and closes it, so that
     ''' a ShowDialog inside the library returns. Dispose the timer after the call that opens it.
