@@ -1611,12 +1611,13 @@ Public Class DataField
                     End Select
                 End If
 ' Reached after every mask key; bSpecialKey is set only by Backspace in KeyDown. Neither it nor a
-' typed key goes into the TextBox itself: Backspace steps the caret back one place, an accepted key
-' moves it to the next input slot in nPosition, one that does not fit leaves it where it is.
+' typed key goes into the TextBox itself: Backspace steps the caret back one place (at the start it
+' stays), an accepted key moves it to the next input slot in nPosition, one that does not fit leaves
+' it where it is.
 LastStepMask:
                 If bSpecialKey Then
                     bSpecialKey = False
-                    Me.SelectionStart = nPosition - 1
+                    If nPosition > 0 Then Me.SelectionStart = nPosition - 1
                     Me.SelectionLength = 0
                     e.Handled = True
                 ElseIf Not Char.IsControl(e.KeyChar) Then

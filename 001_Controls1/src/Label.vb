@@ -285,11 +285,10 @@ Public Class Label
             Return bHeading
         End Get
         Set(ByVal Value As Boolean)
+            ' The font is saved only when the label is not a heading yet, so False gives it back.
+            If Value And Not bHeading Then oFontStore = Me.Font
             bHeading = Value
             If bHeading Then
-                ' The font is saved before switching to bold. Setting Heading to True twice stores
-                ' the bold font, and a later False then keeps it bold.
-                oFontStore = Me.Font
                 Me.Font = New System.Drawing.Font(Me.Font.Name, Me.Font.Size, System.Drawing.FontStyle.Bold)
             Else
                 Me.Font = oFontStore
@@ -434,8 +433,6 @@ Public Class Label
                     ' FitToGrid is set.
                     Me.Location = oSettings.Location
                     Me.Size = oSettings.Size
-                    ' Heading is written back every time the dialog closes, so a label that is
-                    ' already a heading saves its bold font as the font to restore.
                     Me.Heading = oSettings.Heading
 
                 End If

@@ -3,7 +3,8 @@ Imports System.Linq
 ''' <summary>Jobs 2, 4, 5, 6, 9, 10, 12 and 13: what each control does outside edit mode.</summary>
 Public Class ControlTests
 
-    ''' <summary>Job 2: Heading makes the label bold at the same size, and turning it off gives the font back.</summary>
+    ''' <summary>Job 2: Heading makes the label bold at the same size, and turning it off gives the font back, also
+    ''' after Heading was set True twice, as its dialog does when it closes unchanged.</summary>
     <Fact>
     Public Sub LabelHeadingTurnsBoldAndBack()
         Using oForm = Ui.NewForm()
@@ -13,6 +14,7 @@ Public Class ControlTests
             oLabel.Heading = True
             Assert.True(oLabel.Font.Bold)
             Assert.Equal(oFont.Size, oLabel.Font.Size)
+            oLabel.Heading = True
             oLabel.Heading = False
             Assert.Equal(oFont, oLabel.Font)
         End Using

@@ -162,6 +162,10 @@ Public Class DataFieldTests
             oField.SelectionStart = 1
             Ui.Press(oField, Keys.Back, ChrW(8))
             Assert.Equal("%2-##", oField.Text)
+            oField.SelectionStart = 0
+            Ui.Type(oField, Keys.Back, ChrW(8))
+            Assert.Equal("%2-##", oField.Text)
+            Assert.Equal(0, oField.SelectionStart)
         End Using
     End Sub
 
