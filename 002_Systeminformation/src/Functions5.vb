@@ -788,10 +788,10 @@ Public Class Functions5
                 Else
                     bi.AppendLine("Current Refresh Rate : " & tVideoController.sCurrentRefreshRate)
                 End If
-                If tVideoController.sCurrentRefreshRate <> "" Then
-                    bi.AppendLine("Min Refresh Rate : " & tVideoController.sCurrentRefreshRate & " Hz")
+                If tVideoController.sMinRefreshRate <> "" Then
+                    bi.AppendLine("Min Refresh Rate : " & tVideoController.sMinRefreshRate & " Hz")
                 Else
-                    bi.AppendLine("Min Refresh Rate : " & tVideoController.sCurrentRefreshRate)
+                    bi.AppendLine("Min Refresh Rate : " & tVideoController.sMinRefreshRate)
                 End If
                 If tVideoController.sMaxRefreshRate <> "" Then
                     bi.AppendLine("Max Refresh Rate  : " & tVideoController.sMaxRefreshRate & " Hz")
@@ -1800,10 +1800,10 @@ Public Class Functions5
                 Else
                     bi.AppendLine("Current Refresh Rate : " & tVideoController.sCurrentRefreshRate)
                 End If
-                If tVideoController.sCurrentRefreshRate <> "" Then
-                    bi.AppendLine("Min Refresh Rate : " & tVideoController.sCurrentRefreshRate & " Hz")
+                If tVideoController.sMinRefreshRate <> "" Then
+                    bi.AppendLine("Min Refresh Rate : " & tVideoController.sMinRefreshRate & " Hz")
                 Else
-                    bi.AppendLine("Min Refresh Rate : " & tVideoController.sCurrentRefreshRate)
+                    bi.AppendLine("Min Refresh Rate : " & tVideoController.sMinRefreshRate)
                 End If
                 If tVideoController.sMaxRefreshRate <> "" Then
                     bi.AppendLine("Max Refresh Rate  : " & tVideoController.sMaxRefreshRate & " Hz")

@@ -49,7 +49,7 @@ Public Class JobTests
     ''' Job 2: coName lists one adapter per PCI display controller and the selected one fills
     ''' coSettings with the X screen's modes, also when its memory size is unknown (the adapter
     ''' display-adapter adds); the monitor fields are those of the first screen; the report lists
-    ''' every adapter.
+    ''' every adapter, the first with the minimum refresh rate that the tab shows.
     ''' </summary>
     <Fact>
     Public Sub GrafikTabShowsAdaptersAndMonitor()
@@ -64,7 +64,9 @@ Public Class JobTests
                 Assert.Equal(0, f.coName.SelectedIndex)
                 Assert.Contains(f.coSettings.Items.Cast(Of String)(), Function(s) s.StartsWith(sSize))
             End If
-            Assert.Equal(nAdapters, Regex.Matches(Functions5.Systeminformation(), "^Adapter RAM : ", RegexOptions.Multiline).Count)
+            Dim sReport As String = Functions5.Systeminformation()
+            Assert.Equal(nAdapters, Regex.Matches(sReport, "^Adapter RAM : ", RegexOptions.Multiline).Count)
+            Assert.Equal(f.dfMinRefresh.Text.Replace("Hertz", "Hz"), Regex.Match(sReport, "^Min Refresh Rate : (.*)$", RegexOptions.Multiline).Groups(1).Value.Trim())
             Using oGraphics As Graphics = f.CreateGraphics()
                 Assert.Equal({Screen.AllScreens(0).DeviceName, CInt(oGraphics.DpiX).ToString(), CInt(oGraphics.DpiY).ToString()},
                              {f.dfMonitorDescription.Text, f.dfPixelPerXLogicalInch.Text, f.dfPixelPerYLogicalInch.Text})
