@@ -173,7 +173,7 @@ Public Class About
 			lbNetVersion.Text = Functions.GetMonoRuntimeVersion()
 		ElseIf Functions.IsCoreFramework() Then
 			If Environment.Version.Major >= 5 Then
-				lbNetVersion.Text = ".NET Framework " + Environment.Version.ToString()
+				lbNetVersion.Text = ".NET " + Environment.Version.ToString()
 			Else
 				lbNetVersion.Text = ".NET Core " + Environment.Version.ToString()
 			End If
