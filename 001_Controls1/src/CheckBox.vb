@@ -201,13 +201,16 @@ Partial Public Class CheckBox
             Return bEditable
         End Get
         Set(ByVal value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = value
 
             If bEditable Then
                 ' The colour saved here is what leaving edit mode or clearing Mark restores.
-                ' Set this only on a change from False to True: a repeated True saves
+                ' Set this only on a change from False to True: a repeated True would save
                 ' LightBlue as the colour to restore.
-                Me.oBackColor = Me.BackColor
+                If Not bWasEditable Then
+                    Me.oBackColor = Me.BackColor
+                End If
                 Me.BackColor = Color.LightBlue
             Else
                 Try
@@ -356,6 +359,7 @@ Partial Public Class CheckBox
                     ' The dialog result is not checked. The fields are copied back however the
                     ' dialog closes, so unchanged fields write back their old values.
                     oProp.ShowDialog()
+                    oProp.Dispose()
 
                     Me.Text = oSettings.Text
                     Me.ToolTipText = oSettings.ToolTipText
@@ -373,6 +377,7 @@ Partial Public Class CheckBox
 
                         Dim oProp As New PropertyViewer(oSettings)
                         oProp.ShowDialog()
+                        oProp.Dispose()
 
                         Me.Text = oSettings.Text
                         Me.ToolTipText = oSettings.ToolTipText
@@ -435,6 +440,7 @@ Partial Public Class CheckBox
 
                         Dim oProp As New PropertyViewer(oSettings)
                         oProp.ShowDialog()
+                        oProp.Dispose()
 
                         ' OldName keeps the name from before the first rename only. Later
                         ' renames leave it unchanged until it is emptied.
@@ -483,10 +489,10 @@ Partial Public Class CheckBox
 
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         If Editable Then
-            If bMoving Then
-                ' A finished drag always snaps to the grid here, even when FitToGrid is False,
-                ' because MyBase.Location is set directly with the same rounding as the
-                ' Location setter. A resize is never snapped.
+            If bMoving AndAlso FitToGrid Then
+                ' A finished drag snaps to the grid here when FitToGrid is set. MyBase.Location is
+                ' set directly with the same rounding as the Location setter. A resize is never
+                ' snapped.
                 MyBase.Location = New Point(CInt(Location.X / FitToGridSize.X) * FitToGridSize.X, _
                                             CInt(Location.Y / FitToGridSize.Y) * FitToGridSize.Y)
             End If
@@ -584,7 +590,7 @@ Partial Public Class CheckBox
                     End If
                 Else
                     If bLeftEdge Then
-                        If bRightEdge Then
+                        If bTopEdge Then
                             Cursor = Cursors.SizeNWSE
                         ElseIf bBottomEdge Then
                             Cursor = Cursors.SizeNESW
@@ -617,9 +623,10 @@ Partial Public Class CheckBox
         ' base.
         If Editable And (Not TextOnlyEditable AndAlso Not ReducedEditable) Then
             If e.KeyCode = Keys.Delete Then
-                ' Removing detaches the control from its parent but does not dispose it.
+                ' Removing detaches the control from its parent; it is then disposed.
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso Control.ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -634,9 +641,7 @@ Partial Public Class CheckBox
 
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
         If Editable Then
-            ' Controls(Name) returns the first child with that name, compared without case. A
-            ' sibling with the same name would be selected instead of this control.
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             ' Focus colours override the Mark colour. Gaining focus shows LightCoral, and
             ' losing it always returns to LightBlue, even when the control is marked.
             Me.BackColor = Color.LightCoral
@@ -673,21 +678,23 @@ Partial Public Class CheckBox
             If Me.RightToLeft = Windows.Forms.RightToLeft.Yes Then
                 ' For right-to-left text, the indent leaves the text 15 pixels from the right
                 ' edge: a width of 120 and a text width of 80 give an indent of 25.
-                intGlassIndent = Me.Width - CInt(Me.CreateGraphics.MeasureString(Me.Text, Me.Font).Width + 15)
+                intGlassIndent = Me.Width - CInt(e.Graphics.MeasureString(Me.Text, Me.Font).Width + 15)
             End If
 
-            'border
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New SolidBrush(Color.White), New Point(intGlassIndent, 2))
-            ' With the line before, six white copies at x offsets 0 and -2 and y from 1 to 3
-            ' surround the foreground drawn at indent minus 1, giving a halo one pixel wide.
-            ' Ampersands are removed because DrawString would show mnemonic markers literally.
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New SolidBrush(Color.White), New Point(intGlassIndent - 2, 2))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New SolidBrush(Color.White), New Point(intGlassIndent, 1))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New SolidBrush(Color.White), New Point(intGlassIndent - 2, 1))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New SolidBrush(Color.White), New Point(intGlassIndent, 3))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New SolidBrush(Color.White), New Point(intGlassIndent - 2, 3))
-            'the foreground color
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New SolidBrush(Me.ForeColor), New Point(intGlassIndent - 1, 2))
+            Using oWhiteBrush As New SolidBrush(Color.White), oForeBrush As New SolidBrush(Me.ForeColor)
+                'border
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oWhiteBrush, New Point(intGlassIndent, 2))
+                ' With the line before, six white copies at x offsets 0 and -2 and y from 1 to 3
+                ' surround the foreground drawn at indent minus 1, giving a halo one pixel wide.
+                ' Ampersands are removed because DrawString would show mnemonic markers literally.
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oWhiteBrush, New Point(intGlassIndent - 2, 2))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oWhiteBrush, New Point(intGlassIndent, 1))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oWhiteBrush, New Point(intGlassIndent - 2, 1))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oWhiteBrush, New Point(intGlassIndent, 3))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oWhiteBrush, New Point(intGlassIndent - 2, 3))
+                'the foreground color
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oForeBrush, New Point(intGlassIndent - 1, 2))
+            End Using
         End If
     End Sub
 
