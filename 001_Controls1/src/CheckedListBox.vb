@@ -201,11 +201,12 @@ Public Class CheckedListBox
             Return Me.bEditable
         End Get
         Set(ByVal value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = value
             If bEditable = True Then
                 'store the original control background color in order to be able
                 'to restore the control's background color after editing
-                oBackColor = Me.BackColor
+                If Not bWasEditable Then oBackColor = Me.BackColor
                 Me.BackColor = Color.LightBlue
             Else
                 Try
@@ -349,6 +350,7 @@ Public Class CheckedListBox
                     oM1.ToolTipText = Me.ToolTipText
                     Dim PropertyViewerX As PropertyViewer = New PropertyViewer(oM1)
                     PropertyViewerX.ShowDialog()
+                    PropertyViewerX.Dispose()
                     Me.ToolTipText = oM1.ToolTipText
                 End If
             ElseIf Me.ReducedEditable = True Then
@@ -360,6 +362,7 @@ Public Class CheckedListBox
                     oM1.Size = Me.Size
                     Dim PropertyViewerX As PropertyViewer = New PropertyViewer(oM1)
                     PropertyViewerX.ShowDialog()
+                    PropertyViewerX.Dispose()
                     Me.Text = oM1.Text
                     Me.ToolTipText = oM1.ToolTipText
                     ' This goes through this class's Location, so the value snaps when FitToGrid
@@ -409,9 +412,8 @@ Public Class CheckedListBox
                     oM1.Code = Me.Code
                     Dim PropertyViewerX As PropertyViewer = New PropertyViewer(oM1)
                     PropertyViewerX.ShowDialog()
-                    ' Name is the key that OnGotFocus passes to Parent.Controls. It must stay
-                    ' non-empty and unique among siblings, or the lookup returns Nothing or a
-                    ' different control.
+                    PropertyViewerX.Dispose()
+                    ' Name is written back as entered in the dialog.
                     Me.Name = oM1.Name
                     Me.Text = oM1.Text
                     Me.Anchor = oM1.Anchor
@@ -451,10 +453,10 @@ Public Class CheckedListBox
 
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         If Me.Editable = True Then
-            If bMoving = True Then
-                ' On release the control snaps to the grid even when FitToGrid is False, because
-                ' MyBase.Location is set directly here. CInt rounds half to even: with grid (10,
-                ' 23), X 37 gives 40, X 25 gives 20 and Y 50 gives 46.
+            If bMoving = True AndAlso Me.FitToGrid = True Then
+                ' On release the control snaps to the grid when FitToGrid is set. MyBase.Location
+                ' is set directly here. CInt rounds half to even: with grid (10, 23), X 37 gives
+                ' 40, X 25 gives 20 and Y 50 gives 46.
                 MyBase.Location = New Point( _
                                         CInt(Location.X / Me.FitToGridSize.X) * Me.FitToGridSize.X, _
                                         CInt(Location.Y / Me.FitToGridSize.Y) * Me.FitToGridSize.Y _
@@ -618,9 +620,10 @@ Public Class CheckedListBox
         ' handler, so arrow keys do not move the list selection.
         If Me.Editable = True And (Me.TextOnlyEditable = False AndAlso Me.ReducedEditable = False) Then
             If e.KeyCode = Keys.Delete Then
-                ' ControlCollection.Remove detaches the control without disposing it.
+                ' ControlCollection.Remove detaches the control; it is then disposed.
                 Me.Parent.Controls.Remove(Me)  '--> remove current control (ie Me) from Parent.ControlCollection
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso System.Windows.Forms.Control.ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -639,7 +642,7 @@ Public Class CheckedListBox
     ''' </summary>
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
         If Me.Editable = True Then
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             Me.BackColor = Color.LightCoral
         End If
         MyBase.OnGotFocus(e)
