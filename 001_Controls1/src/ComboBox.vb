@@ -111,7 +111,7 @@ Imports System.Drawing.Design
         FitToGridSize = New Drawing.Point(10, 23)
         OldName = ""
 
-        ' Selection and focus handling look the box up by Name in its parent, so it must have one.
+        ' The selection below looks the box up by Name in its parent, so it must have one.
         ' A GUID string keeps it apart from its siblings.
         If String.IsNullOrEmpty(Me.Name) Then
             Me.Name = System.Guid.NewGuid.ToString
@@ -385,11 +385,12 @@ Imports System.Drawing.Design
             Return bEditable
         End Get
         Set(ByVal Value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             ' bEditable is set before the colour changes. Otherwise the BackColor setter would
             ' record LightBlue as the normal colour in oBackColor.
             bEditable = Value
             If bEditable Then
-                oBackColor = Me.BackColor
+                If Not bWasEditable Then oBackColor = Me.BackColor
                 Me.BackColor = Drawing.Color.LightBlue
             Else
                 Try
@@ -455,12 +456,12 @@ Imports System.Drawing.Design
         End Get
         Set(ByVal Value As Boolean)
             bMark = Value
-            ' In edit mode a marked box is LightBlue and an unmarked one Blue. Outside edit mode
+            ' In edit mode a marked box is Blue and an unmarked one LightBlue. Outside edit mode
             ' the normal colour is restored.
             If bEditable And bMark Then
-                Me.BackColor = Drawing.Color.LightBlue
-            ElseIf bEditable Then
                 Me.BackColor = Drawing.Color.Blue
+            ElseIf bEditable Then
+                Me.BackColor = Drawing.Color.LightBlue
             Else
                 Me.BackColor = oBackColor
             End If
@@ -577,6 +578,7 @@ Imports System.Drawing.Design
                 ' The key is consumed and the base handler is not called.
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso Control.ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -649,7 +651,7 @@ Imports System.Drawing.Design
                 With e.Graphics
                     Dim borderRect As Drawing.Rectangle = e.Bounds
                     Dim fontItem As Drawing.Font = Me.Font
-                    Dim brushForegroundColor As Drawing.Brush = New Drawing.SolidBrush(Me.ForeColor)
+                    Dim brushForegroundColor As Drawing.Brush = Nothing
                     ' Size is in the font's own unit; above 10, text and shapes are antialiased.
                     If fontItem.Size > 10 Then
                         .SmoothingMode = Drawing2D.SmoothingMode.HighQuality
@@ -701,8 +703,11 @@ Imports System.Drawing.Design
                     End Try
                     Dim intY As Integer = e.Bounds.Top + 1
                     Dim intX As Integer = 5
-                    .DrawString(sText, fontItem, brushForegroundColor, intX, intY)
-                    brushForegroundColor.Dispose()
+                    Try
+                        .DrawString(sText, fontItem, brushForegroundColor, intX, intY)
+                    Finally
+                        brushForegroundColor.Dispose()
+                    End Try
                 End With
             Catch
             End Try
@@ -714,7 +719,7 @@ Imports System.Drawing.Design
                     With e.Graphics
                         Dim borderRect As Drawing.Rectangle = e.Bounds
                         Dim fontItem As Drawing.Font = Me.Font
-                        Dim brushForegroundColor As Drawing.Brush = New Drawing.SolidBrush(Me.ForeColor)
+                        Dim brushForegroundColor As Drawing.Brush = Nothing
                         If fontItem.Size > 10 Then
                             .SmoothingMode = Drawing2D.SmoothingMode.HighQuality
                             .TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
@@ -760,8 +765,11 @@ Imports System.Drawing.Design
                         End Try
                         Dim intY As Integer = e.Bounds.Top + 1
                         Dim intX As Integer = 5
-                        .DrawString(sText, fontItem, brushForegroundColor, intX, intY)
-                        brushForegroundColor.Dispose()
+                        Try
+                            .DrawString(sText, fontItem, brushForegroundColor, intX, intY)
+                        Finally
+                            brushForegroundColor.Dispose()
+                        End Try
                     End With
                 Catch
                 End Try
@@ -789,6 +797,7 @@ Imports System.Drawing.Design
                     'hier wird Control.Text mittels PropertyGrid editieret
                     Dim ac As New Controls1.PropertyViewer(oSettings)
                     ac.ShowDialog()
+                    ac.Dispose()
 
                     Me.ToolTipText = oSettings.ToolTipText
                 End If
@@ -805,6 +814,7 @@ Imports System.Drawing.Design
                     'hier wird Control.Text mittels PropertyGrid editieret
                     Dim ac As New Controls1.PropertyViewer(oSettings)
                     ac.ShowDialog()
+                    ac.Dispose()
 
                     Me.ToolTipText = oSettings.ToolTipText
                     ' Location goes through the overloaded setter, so it snaps when FitToGrid is
@@ -890,6 +900,7 @@ Imports System.Drawing.Design
                     ' The edited values are written back after the dialog closes, whatever its
                     ' result.
                     ac.ShowDialog()
+                    ac.Dispose()
 
                     ' OldName keeps the name from before the first rename. Later renames do not
                     ' overwrite it while it is non-empty.
@@ -977,7 +988,7 @@ Imports System.Drawing.Design
             '
             ' bMoving wird auf False um die MouseMove Event-Code zu verbieten
             '
-            If bMoving Then
+            If bMoving AndAlso Me.FitToGrid Then
                 '
                 ' Location wird an die Grid-Richtlinien angepasst
                 '
@@ -1113,7 +1124,7 @@ Imports System.Drawing.Design
                     End If
                 Else
                     If bLeftEdge Then
-                        If bRightEdge Then
+                        If bTopEdge Then
                             Me.Cursor = System.Windows.Forms.Cursors.SizeNWSE
                         ElseIf bBottomEdge Then
                             Me.Cursor = System.Windows.Forms.Cursors.SizeNESW
@@ -1149,7 +1160,7 @@ Imports System.Drawing.Design
         If Me.Editable Then
             ' Edit-mode focus is shown in LightCoral. bEditable is already True, so oBackColor is
             ' not touched.
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             Me.BackColor = Drawing.Color.LightCoral
         ElseIf Me.AutoCompleteInList AndAlso Me.DropDownStyle = ComboBoxStyle.DropDown AndAlso Me.AutoCompleteMode <> AutoCompleteMode.None AndAlso Me.AutoCompleteSource = AutoCompleteSource.ListItems Then
             ' Selecting the whole text lets typing replace it.
