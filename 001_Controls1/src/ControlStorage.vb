@@ -130,8 +130,8 @@ Public Class ControlStorage
                         Catch
                         End Try
                     Case "Items"
-                        Dim oComboBoxObjectCollection As System.Windows.Forms.ComboBox.ObjectCollection
-                        oComboBoxObjectCollection = CType(Property_Renamed.GetValue(oControl), System.Windows.Forms.ComboBox.ObjectCollection)
+                        Dim oComboBoxObjectCollection As System.Collections.IEnumerable
+                        oComboBoxObjectCollection = CType(Property_Renamed.GetValue(oControl), System.Collections.IEnumerable)
                         For Each oObject In oComboBoxObjectCollection
                             oItems.Add(oObject.ToString)
                         Next
