@@ -66,13 +66,13 @@ Public Class CopyPasteControls
             End If
         Next
 
-        'set combobox items
+        'set list items
         If oControlStorage.Items.Count > 0 Then
             Try
-                Dim oComboBox As ComboBox = CType(oControl, ComboBox)
-                oComboBox.Items.Clear()
+                Dim oItems As IList = CType(TypeDescriptor.GetProperties(oControl)("Items").GetValue(oControl), IList)
+                oItems.Clear()
                 For Each sItem As [String] In oControlStorage.Items
-                    oComboBox.Items.Add(sItem)
+                    oItems.Add(sItem)
                 Next
             Catch
             End Try
@@ -85,7 +85,7 @@ Public Class CopyPasteControls
         End If
 
         Select Case oControlStorage.ControlName
-            Case "PushButton" : CType(oControl, PushButton).Image = oBitmap
+            Case "PushButton" : If oBitmap IsNot Nothing Then CType(oControl, PushButton).Image = oBitmap
         End Select
 
         If bEnableCopyControl = True Then
