@@ -117,11 +117,12 @@ Partial Public Class DataGridView
             Return bEditable
         End Get
         Set(ByVal Value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = Value
-            ' The color to restore is saved only when editing is switched on. Switching on twice
-            ' in a row saves LightBlue as the color to restore.
+            ' The color to restore is saved only when editing is switched on from off, so
+            ' switching on twice in a row keeps the first saved color.
             If bEditable Then
-                Me.oBackColor = Me.BackColor
+                If Not bWasEditable Then Me.oBackColor = Me.BackColor
                 Me.BackColor = Color.LightBlue
                 oContextMenuStripStore = Me.ContextMenuStrip
             Else
@@ -155,12 +156,12 @@ Partial Public Class DataGridView
             Return bMark
         End Get
         Set(ByVal Value As Boolean)
-            ' While editable, a marked control is light blue and an unmarked one is blue.
+            ' While editable, a marked control is blue and an unmarked one is light blue.
             bMark = Value
             If bEditable And bMark Then
-                Me.BackColor = Color.LightBlue
-            ElseIf bEditable Then
                 Me.BackColor = Color.Blue
+            ElseIf bEditable Then
+                Me.BackColor = Color.LightBlue
             Else
                 Me.BackColor = oBackColor
             End If
@@ -193,7 +194,7 @@ Partial Public Class DataGridView
 
         ' Row 0 has no previous row to compare with. Only the displayed value is blanked; the cell
         ' value itself is unchanged.
-        If Me.GroupByGrid AndAlso args.RowIndex <> 0 AndAlso Me.IsRepeatedCellValue(args.RowIndex, args.ColumnIndex) Then
+        If Me.GroupByGrid AndAlso args.RowIndex >= 1 AndAlso args.ColumnIndex >= 0 AndAlso Me.IsRepeatedCellValue(args.RowIndex, args.ColumnIndex) Then
 
             args.Value = String.Empty
             ' Marks the value as final so the grid applies no further formatting to the blank.
@@ -230,10 +231,7 @@ Partial Public Class DataGridView
     End Sub
     Protected Overrides Sub OnMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
         If Me.Editable Then
-            ' Controls.Item looks the control up by Name. If Name is empty or not found, it
-            ' returns Nothing and Select throws. If another control has the same Name, the first
-            ' match is selected.
-            Me.Parent.Controls.Item(Me.Name).Select()
+            Me.Select()
             If Me.ReducedEditable Then
                 If e.Button = System.Windows.Forms.MouseButtons.Right Then
                     Dim oS As New DataGridView.SettingsReduced
@@ -241,6 +239,7 @@ Partial Public Class DataGridView
                     oS.Size = Me.Size
                     Dim p As New PropertyViewer(oS)
                     p.ShowDialog()
+                    p.Dispose()
                     ' These assignments go through the shadowed Location setter, so a location
                     ' entered in the dialog is snapped when FitToGrid is on.
                     Me.Location = oS.Location
@@ -282,9 +281,9 @@ Partial Public Class DataGridView
 
                     Dim p As New PropertyViewer(oS)
                     p.ShowDialog()
+                    p.Dispose()
 
-                    ' The Name entered here must stay non-empty and unique in the parent, or the
-                    ' Select lookups on the next mouse or focus event fail.
+                    ' The Name is written back as entered in the dialog.
                     Me.Name = oS.Name
                     Me.Text = oS.Text
                     Me.Anchor = oS.Anchor
@@ -320,12 +319,12 @@ Partial Public Class DataGridView
         End If
     End Sub
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
-        ' This runs in both modes and needs a Parent.
-        Me.Parent.Controls.Item(Me.Name).Select()
+        ' This runs in both modes.
+        Me.Select()
 
         If Me.Editable Then
-            If Me.bMoving Then
-                ' The end of every drag snaps to the grid, even when FitToGrid is False. It writes
+            If Me.bMoving AndAlso Me.FitToGrid Then
+                ' The end of a drag snaps to the grid when FitToGrid is True. It writes
                 ' MyBase.Location because the rounding has already been done here.
                 MyBase.Location = New System.Drawing.Point(CType(Me.Location.X / FitToGridSize.X, Integer) * FitToGridSize.X, CType(Me.Location.Y / FitToGridSize.Y, Integer) * FitToGridSize.Y)
             End If
@@ -416,7 +415,7 @@ Partial Public Class DataGridView
                     End If
                 Else
                     If bLeftEdge Then
-                        If bRightEdge Then
+                        If bTopEdge Then
                             Me.Cursor = Cursors.SizeNWSE
                         ElseIf bBottomEdge Then
                             Me.Cursor = Cursors.SizeNESW
@@ -449,9 +448,10 @@ Partial Public Class DataGridView
         ' full edit mode, keys other than these three are swallowed.
         If Me.Editable And Not Me.ReducedEditable Then
             If e.KeyCode = Keys.Delete Then
-                ' The control is only removed from the parent, not disposed.
+                ' The control is removed from the parent and disposed.
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso Control.ModifierKeys = Keys.Control Then
                 'copy
                 CopyPasteControls.CopyControl2ClipBoard(Me)
@@ -467,7 +467,7 @@ Partial Public Class DataGridView
     End Sub
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
         If Me.Editable Then
-            Me.Parent.Controls.Item(Me.Name).Select()
+            Me.Select()
             ' Focus is shown as light coral and turns back to light blue on losing focus.
             Me.BackColor = Color.LightCoral
         End If
