@@ -165,14 +165,14 @@ Partial Public Class DateTimePicker
             Return bEditable
         End Get
         Set(ByVal Value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = Value
-            ' The current BackColor and UserPaint are saved here and restored when Editable is set
-            ' to False. Setting True again while already True would save LightBlue as the colour
-            ' to restore.
+            ' The current BackColor and UserPaint are saved here on a switch from False to True
+            ' and restored when Editable is set to False. Setting True again keeps them.
             If bEditable Then
-                oBackColor = BackColor
+                If Not bWasEditable Then oBackColor = BackColor
                 BackColor = Color.LightBlue
-                bUserPaintStore = UserPaint
+                If Not bWasEditable Then bUserPaintStore = UserPaint
                 UserPaint = True
             Else
                 Try
@@ -206,9 +206,9 @@ Partial Public Class DateTimePicker
         Set(ByVal Value As Boolean)
             bMark = Value
             If bEditable And bMark Then
-                BackColor = Color.LightBlue
-            ElseIf bEditable Then
                 BackColor = Color.Blue
+            ElseIf bEditable Then
+                BackColor = Color.LightBlue
             Else
                 BackColor = oBackColor
             End If
@@ -362,6 +362,7 @@ Partial Public Class DateTimePicker
                     oSettings.ToolTipText = ToolTipText
                     Dim oPropertyViewer As New PropertyViewer(oSettings)
                     oPropertyViewer.ShowDialog()
+                    oPropertyViewer.Dispose()
                     ToolTipText = oSettings.ToolTipText
                     Exit Sub
                 End If
@@ -373,6 +374,7 @@ Partial Public Class DateTimePicker
                     oSettings.Size = Size
                     Dim oPropertyViewer As New PropertyViewer(oSettings)
                     oPropertyViewer.ShowDialog()
+                    oPropertyViewer.Dispose()
                     ToolTipText = oSettings.ToolTipText
                     Location = oSettings.Location
                     Size = oSettings.Size
@@ -422,6 +424,7 @@ Partial Public Class DateTimePicker
                     ' The values are copied back after the dialog closes, whatever it returned.
                     Dim oPropertyViewer As New PropertyViewer(oSettings)
                     oPropertyViewer.ShowDialog()
+                    oPropertyViewer.Dispose()
                     ' OldName keeps the first name the control had, even through later renames.
                     If Name <> oSettings.Name AndAlso String.IsNullOrEmpty(OldName) Then OldName = Name
                     Name = oSettings.Name
@@ -467,10 +470,10 @@ Partial Public Class DateTimePicker
 
     Protected Overrides Sub OnMouseUp(e As System.Windows.Forms.MouseEventArgs)
         If Editable Then
-            If bMoving Then
-                ' This snaps on release whenever a move ends, even when FitToGrid is False. During
-                ' the drag, MyBase.Location is set directly, so the control follows the cursor
-                ' freely and lands on the grid only here.
+            If bMoving AndAlso FitToGrid Then
+                ' This snaps on release when a move ends and FitToGrid is True. During the drag,
+                ' MyBase.Location is set directly, so the control follows the cursor freely and
+                ' lands on the grid only here.
                 MyBase.Location = New Point(CInt(Location.X / FitToGridSize.X) * FitToGridSize.X, CInt(Location.Y / FitToGridSize.Y) * FitToGridSize.Y)
             End If
             bMoving = False
@@ -555,7 +558,7 @@ Partial Public Class DateTimePicker
                         MyBase.Cursor = Cursors.Default
                     End If
                 Else
-                    If bLeftEdge AndAlso bRightEdge Then
+                    If bLeftEdge AndAlso bTopEdge Then
                         MyBase.Cursor = Cursors.SizeNWSE
                     ElseIf bLeftEdge AndAlso bBottomEdge Then
                         MyBase.Cursor = Cursors.SizeNESW
@@ -584,9 +587,10 @@ Partial Public Class DateTimePicker
         ' keys go to the base picker.
         If Editable And Not TextOnlyEditable And Not ReducedEditable Then
             If e.KeyCode = Keys.Delete Then
-                ' Removing the control from Parent.Controls does not dispose it.
+                ' The control is removed from Parent.Controls and then disposed.
                 Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -601,7 +605,7 @@ Partial Public Class DateTimePicker
 
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
         If Editable Then
-            Parent.Controls(Name).Select()
+            Me.Select()
             ' While editing, the focused control is LightCoral and returns to LightBlue when focus
             ' leaves.
             BackColor = Color.LightCoral
