@@ -86,6 +86,7 @@ Partial Public Class Frame
     Public Sub New(ByVal oParent As TabPage)
         MyBase.New()
         InitializeComponent()
+        Me._FitToGridSize = New Point(10, 23)
         Me.Parent = oParent
         Me.Parent.Controls.Add(Me)
         Try
@@ -503,11 +504,11 @@ Partial Public Class Frame
 
     ''' <summary>
     ''' In edit mode the base handler is not called, so MouseDown subscribers receive nothing. The
-    ''' frame selects itself by name first.
+    ''' frame selects itself first.
     ''' </summary>
     Protected Overrides Sub OnMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
         If Me.Editable Then
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
 
             ' In text-only mode a right-click edits just the caption in a dialog. No move or
             ' resize starts in this mode.
@@ -517,6 +518,7 @@ Partial Public Class Frame
                     o.Text = Me.Text
                     Dim pv As New PropertyViewer(o)
                     pv.ShowDialog()
+                    pv.Dispose()
                     Me.Text = o.Text
                 End If
                 Exit Sub
@@ -528,6 +530,7 @@ Partial Public Class Frame
                     o.Size = Me.Size
                     Dim pv As New PropertyViewer(o)
                     pv.ShowDialog()
+                    pv.Dispose()
                     Me.Text = o.Text
                     ' This assignment goes through the snapping Location setter.
                     Me.Location = o.Location
@@ -610,11 +613,11 @@ Partial Public Class Frame
     ''' </summary>
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         If Me.Editable Then
-            If Me.bMoving Then
+            If Me.bMoving AndAlso Me.FitToGrid Then
                 Try
-                    ' The final position after a drag is snapped with FitToGridSize whether or not
-                    ' FitToGrid is set. A failure here, such as a zero grid, is swallowed and
-                    ' leaves the position unsnapped.
+                    ' The final position after a drag is snapped with FitToGridSize when FitToGrid
+                    ' is set. A failure here, such as a zero grid, is swallowed and leaves the
+                    ' position unsnapped.
                     MyBase.Location = New Point(CInt(Me.Location.X / Me.FitToGridSize.X) * Me.FitToGridSize.X, CInt(Me.Location.Y / Me.FitToGridSize.Y) * Me.FitToGridSize.Y)
                 Catch
                 End Try
@@ -699,7 +702,7 @@ Partial Public Class Frame
                             End If
                         Else
                             If Me.bLeftEdge Then
-                                If Me.bRightEdge Then
+                                If Me.bTopEdge Then
                                     Me.Cursor = Cursors.SizeNWSE
                                 ElseIf Me.bBottomEdge Then
                                     Me.Cursor = Cursors.SizeNESW
@@ -801,7 +804,7 @@ Partial Public Class Frame
                             End If
                         Else
                             If Me.bLeftEdge Then
-                                If Me.bRightEdge Then
+                                If Me.bTopEdge Then
                                     Me.Cursor = Cursors.SizeNWSE
                                 ElseIf Me.bBottomEdge Then
                                     Me.Cursor = Cursors.SizeNESW
@@ -841,13 +844,15 @@ Partial Public Class Frame
                 If Not Me.Parent Is Nothing AndAlso Me.Parent.ToString.StartsWith("Controls1") Then
                     If e.KeyCode = Keys.Delete Then
                         ' An empty question deletes without asking. The dialog defaults to Cancel.
-                        ' Controls.Remove detaches the frame without disposing it.
+                        ' A removed frame is disposed.
                         If Me.TranslateDeleteQuestion <> "" Then
                             If MessageBox.Show(Me.TranslateDeleteQuestion, Me.Text, MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
                                 Me.Parent.Controls.Remove(Me)
+                                Me.Dispose()
                             End If
                         Else
                             Me.Parent.Controls.Remove(Me)
+                            Me.Dispose()
                         End If
                         e.Handled = True
                     ElseIf e.KeyCode = Keys.C AndAlso Control.ModifierKeys = Keys.Control Then
@@ -888,11 +893,11 @@ Partial Public Class Frame
     End Sub
 
     ''' <summary>
-    ''' In edit mode the frame re-selects itself through the parent by name whenever it gets focus.
+    ''' In edit mode the frame re-selects itself whenever it gets focus.
     ''' </summary>
     Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
         If Me.Editable Then
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
         End If
         MyBase.OnGotFocus(e)
     End Sub
@@ -917,7 +922,7 @@ Partial Public Class Frame
             ' With right-to-left layout the caption ends 5 px from the right edge. Example: Width
             ' 200 and a 60 px wide text give 135.
             If Me.RightToLeft = Windows.Forms.RightToLeft.Yes Then
-                iPosition = Me.Width - CInt(Me.CreateGraphics.MeasureString(Me.Text, Me.Font).Width + 5)
+                iPosition = Me.Width - CInt(e.Graphics.MeasureString(Me.Text, Me.Font).Width + 5)
             End If
             Dim brushWhite As SolidBrush = New SolidBrush(Color.White)
             e.Graphics.DrawString(Me.Text, Me.Font, brushWhite, New Point(iPosition, 0))
@@ -933,6 +938,8 @@ Partial Public Class Frame
 
             Dim brushBlack As SolidBrush = New SolidBrush(Me.ForeColor)
             e.Graphics.DrawString(Me.Text, Me.Font, brushBlack, New Point(iPosition - 1, 0))
+            brushBlack.Dispose()
+            brushWhite.Dispose()
         End If
     End Sub
 
@@ -999,6 +1006,7 @@ Partial Public Class Frame
         Dim pv As New PropertyViewer(o)
         ' The values are copied back whatever ShowDialog returns.
         pv.ShowDialog()
+        pv.Dispose()
         Me.Text = o.Text
         Me.Anchor = o.Anchor
         ' This assignment goes through the snapping Location setter.
