@@ -448,10 +448,11 @@ Public Class ImageBox
         End Get
         Set(ByVal Value As Boolean)
 
+            Dim bWasEditable As Boolean = bEditable
             bEditable = Value
 
             If bEditable Then
-                oBackColor = picImageBox.BackColor
+                If Not bWasEditable Then oBackColor = picImageBox.BackColor
                 picImageBox.BackColor = Color.LightBlue
                 BackColor = picImageBox.BackColor
             Else
@@ -570,7 +571,9 @@ Public Class ImageBox
     Private Sub WriteText(ByVal sImageText As String)
 
         ' Write text on image if required
-        picImageBox.CreateGraphics().DrawString(sImageText, New Font("Tahoma", 8), New SolidBrush(Color.LawnGreen), 0, 0)
+        Using g As Graphics = picImageBox.CreateGraphics(), fText As New Font("Tahoma", 8), brText As New SolidBrush(Color.LawnGreen)
+            g.DrawString(sImageText, fText, brText, 0, 0)
+        End Using
 
     End Sub
 #End Region
@@ -735,7 +738,7 @@ Public Class ImageBox
             Try
                 picImageBox.Refresh()
             Catch
-                picImageBox = New ImageBoxSelect()
+                picImageBox.Image = Nothing
             End Try
 
             ' Write text
@@ -861,7 +864,7 @@ Public Class ImageBox
             Try
                 picImageBox.Refresh()
             Catch
-                picImageBox = New ImageBoxSelect()
+                picImageBox.Image = Nothing
             End Try
             WriteText(sImageText)
         Catch
@@ -1141,7 +1144,7 @@ Public Class ImageBox
     Public Sub Insert()
         Try
             ' Copy the picture from the clipboard
-            picImage = CType(Clipboard.GetImage(), Bitmap)
+            If Clipboard.ContainsImage() Then picImage = CType(Clipboard.GetImage(), Bitmap)
         Catch
 
         End Try
@@ -1166,26 +1169,28 @@ Public Class ImageBox
             Select Case (New FileInfo(sPath).Extension.ToLower)
                 Case ".bmp", ".png", ".gif", ".tif", ".wmf", ".emf", ".exif", ".ico"
                     Try
-                        Dim FS As New FileStream(sPath, FileMode.Open, FileAccess.Read)
-                        If FS.CanRead Then
-                            bmp = New Bitmap(FS)
-                        End If
-                        FS.Close()
-                        FS.Dispose()
+                        Using FS As New FileStream(sPath, FileMode.Open, FileAccess.Read)
+                            If FS.CanRead Then
+                                Using bmpStream As New Bitmap(FS)
+                                    bmp = New Bitmap(bmpStream)
+                                End Using
+                            End If
+                            FS.Close()
+                        End Using
                     Catch
                     End Try
                     Exit Select
                 Case ".jpg", ".jpeg"
                     Try
-                        Dim FS As New FileStream(sPath, FileMode.Open, FileAccess.Read)
-                        If FS.CanRead Then
-                            Dim mem = New MemoryStream()
-                            bmp = New Bitmap(FS)
-                            bmp.Save(mem, Imaging.ImageFormat.Png)
-                            bmp = New Bitmap(mem)
-                        End If
-                        FS.Close()
-                        FS.Dispose()
+                        Using FS As New FileStream(sPath, FileMode.Open, FileAccess.Read)
+                            If FS.CanRead Then
+                                Dim mem = New MemoryStream()
+                                bmp = New Bitmap(FS)
+                                bmp.Save(mem, Imaging.ImageFormat.Png)
+                                bmp = New Bitmap(mem)
+                            End If
+                            FS.Close()
+                        End Using
                     Catch
                     End Try
                     Exit Select
@@ -1217,12 +1222,14 @@ Public Class ImageBox
             Select Case (New FileInfo(sPath).Extension.ToLower)
                 Case ".jpg", ".jpeg", ".png", ".bmp", ".gif", ".tif", ".wmf", ".emf", ".exif", ".ico"
                     Try
-                        Dim FS As New FileStream(sPath, FileMode.Open, FileAccess.Read)
-                        If FS.CanRead Then
-                            bmp = New Bitmap(FS)
-                        End If
-                        FS.Close()
-                        FS.Dispose()
+                        Using FS As New FileStream(sPath, FileMode.Open, FileAccess.Read)
+                            If FS.CanRead Then
+                                Using bmpStream As New Bitmap(FS)
+                                    bmp = New Bitmap(bmpStream)
+                                End Using
+                            End If
+                            FS.Close()
+                        End Using
                     Catch
                     End Try
                     Exit Select
@@ -1243,7 +1250,7 @@ Public Class ImageBox
             End Select
             If Not (bmp Is Nothing) Then
                 sFileName = sPath
-                picImage = LoadImage(sFileName)
+                picImage = bmp
 
                 ' Set the scroll position back to zero for both
                 ' images and all sizes
@@ -1272,7 +1279,7 @@ Public Class ImageBox
             Return False
         End Try
 
-        Dim bmp As New Bitmap(picImage)
+        Using bmp As New Bitmap(picImage)
 
         Select Case NewFile.Extension.ToLower
             Case ".bmp"
@@ -1296,6 +1303,7 @@ Public Class ImageBox
             Case Else
                 bmp.Save(sPath, ImageFormat.Png)
         End Select
+        End Using
         Return True
     End Function
 #End Region
@@ -1317,10 +1325,11 @@ Public Class ImageBox
             Exit Sub
         End If
 
-        Dim g As Graphics = picImageBox.CreateGraphics
-        Dim Source As New Rectangle(tScroll.X, tScroll.Y, Width, Height)
-        Dim Destination As New Rectangle(0, 0, Width, Height)
-        g.DrawImage(picImageBox.Image, Destination, Source, GraphicsUnit.Pixel)
+        Using g As Graphics = picImageBox.CreateGraphics
+            Dim Source As New Rectangle(tScroll.X, tScroll.Y, Width, Height)
+            Dim Destination As New Rectangle(0, 0, Width, Height)
+            g.DrawImage(picImageBox.Image, Destination, Source, GraphicsUnit.Pixel)
+        End Using
 
     End Sub
 
@@ -1362,6 +1371,7 @@ Public Class ImageBox
                     Dim lets As New SettingsReduced() With {.Location = Location, .Size = Size}
                     Dim sc As New PropertyViewer(lets)
                     sc.ShowDialog()
+                    sc.Dispose()
                     Location = lets.Location
                     Size = lets.Size
                 End If
@@ -1423,6 +1433,7 @@ Public Class ImageBox
                     ElseIf (sc.Move2Clipbopard) Then
                         CopyPasteControls.MoveControl2ClipBoard(Me)
                     End If
+                    sc.Dispose()
                 End If
                 ' Move and Resize
                 If e.Button = MouseButtons.Left Then
@@ -1505,8 +1516,13 @@ Public Class ImageBox
             sDragDropFile = ""
             If e.Data.GetDataPresent(DataFormats.Bitmap) Then
                 Try
-                    Dim ms As New MemoryStream(Convert.FromBase64String(e.Data.GetData(DataFormats.Bitmap, True).ToString()))
-                    Bitmap = CType(Image.FromStream(ms), Bitmap)
+                    Dim oDropData As Object = e.Data.GetData(DataFormats.Bitmap, True)
+                    If TypeOf oDropData Is Bitmap Then
+                        Bitmap = CType(oDropData, Bitmap)
+                    Else
+                        Dim ms As New MemoryStream(Convert.FromBase64String(oDropData.ToString()))
+                        Bitmap = CType(Image.FromStream(ms), Bitmap)
+                    End If
                     DragDropImageChange = True
                 Catch
 
@@ -1542,7 +1558,9 @@ Public Class ImageBox
                         Try
                             For Each strFile As String In CType(e.Data.GetData(DataFormats.FileDrop), String())
                                 ' multiple files = Multiple runs
-                                Bitmap = CType(Image.FromFile(strFile), Bitmap)
+                                Using imgFile As Image = Image.FromFile(strFile), bmpFile As New Bitmap(imgFile)
+                                    Bitmap = bmpFile
+                                End Using
                                 sDragDropFile = strFile
                                 DragDropImageChange = True
                             Next
@@ -1556,7 +1574,9 @@ Public Class ImageBox
                 Try
                     For Each strFile As String In CType(e.Data.GetData(DataFormats.FileDrop), String())
                         ' multiple files = Multiple runs
-                        Bitmap = CType(Image.FromFile(strFile), Bitmap)
+                        Using imgFile As Image = Image.FromFile(strFile), bmpFile As New Bitmap(imgFile)
+                            Bitmap = bmpFile
+                        End Using
                         sDragDropFile = strFile
                         DragDropImageChange = True
                     Next
@@ -1690,7 +1710,7 @@ Public Class ImageBox
 
     Private Sub ImageBox_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles picImageBox.MouseUp
         If Editable = True Then
-            If bMoving Then
+            If bMoving AndAlso FitToGrid Then
                 ' Check if moved
                 MyBase.Location = New Point(CInt(MyBase.Location.X / FitToGridSize.X) * FitToGridSize.X, CInt(MyBase.Location.Y / FitToGridSize.Y) * FitToGridSize.Y)
             End If
@@ -1710,6 +1730,7 @@ Public Class ImageBox
             If e.KeyCode = Keys.Delete Then
                 Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
 
                 ' Copy control to clipboard
             ElseIf e.KeyCode = Keys.C AndAlso (Control.ModifierKeys = Keys.Control) Then
@@ -1741,7 +1762,7 @@ Public Class ImageBox
                     ' Handled by me
                     e.Handled = True
                     ' Paste from Clipboard
-                ElseIf e.KeyCode = Keys.V AndAlso (Control.ModifierKeys = Keys.Control) Then
+                ElseIf e.KeyCode = Keys.V AndAlso (Control.ModifierKeys = Keys.Control) AndAlso Clipboard.ContainsImage() Then
                     Bitmap = CType(Clipboard.GetImage(), Bitmap)
                     CopyPasteImageChange = True
 
@@ -1761,7 +1782,7 @@ Public Class ImageBox
 
     Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
         If Editable Then
-            Parent.Controls(Name).Select()
+            Me.Select()
             picImageBox.BackColor = Color.LightCoral
         Else
             If AllowCopyPaste Then
@@ -1925,6 +1946,7 @@ Public Class ImageBox
         Dim Stride As Integer = ((Xanz * 3) + 3) And (Not 3) '  breite bytes einer Bildzeile 
         Dim Data As Byte() = New Byte(((Yanz * Stride) - 1)) {}
         Dim DataD As Byte() = New Byte(((Yanz * Stride) - 1)) {}
+        Dim Daten_Handle As GCHandle = GCHandle.Alloc(Data, GCHandleType.Pinned)
 
         Dim Ziel_Handle As GCHandle = GCHandle.Alloc(Data, GCHandleType.Pinned) '  Data pinnen (ansonsten kann der GC es bewegen!) 
         Dim Ziel_Bitmap As New Bitmap(Xanz, Yanz, Stride, PixelFormat.Format24bppRgb, Ziel_Handle.AddrOfPinnedObject()) '  Zielbitmap erstellen und Header einsetzen 
@@ -1933,6 +1955,8 @@ Public Class ImageBox
             gr.DrawImageUnscaledAndClipped(InBitmap, sourceRectangle) '  /Zielbitmap mit den Bilddaten f¸llen. Unscaled, also 1:1-Kopie ohne Zoom etc. 
         End Using
         Dim x1 As Integer, y1 As Integer
+        ColOrgDiff = 0
+        ErrDiff = 0
         For y1 = 0 To Yanz - 1
             For x1 = 0 To Xanz - 1
                 OrgPixelPos = (y1 * Stride) + (x1 * 3) '  Bytep¸osition selektieren
@@ -2021,7 +2045,10 @@ Public Class ImageBox
         Dim Bmp As BitmapData = Ziel_Bitmap.LockBits(sourceRectangle, ImageLockMode.WriteOnly Or ImageLockMode.UserInputBuffer, Ziel_Bitmap.PixelFormat, Locked) '  Locken-Header f¸r die Offsetermittlung dem Bitmapheader zuweisen 
         Ziel_Bitmap.UnlockBits(Bmp) '  Bitmap sperren und Bitmapinfo (Bmp) return √ler Header (Locked) gesetzt 
         Ziel_Handle.Free() '  Datahandle freigeben, sodass der Bitmapheader √ler Locked-Instanz mit den Daten gef¸llt und dem Bitmapheader zugewiesen werden kann, denn erst dann sperrt er die Instanz (Bmp) und instanziert die Info korrekt 
-        Return Ziel_Bitmap '  Bitmap zur¸ckliefern 
+        Dim Ergebnis As New Bitmap(Ziel_Bitmap)
+        Ziel_Bitmap.Dispose()
+        Daten_Handle.Free()
+        Return Ergebnis '  Bitmap zur¸ckliefern 
     End Function
 
     Private mDivisor As Integer = 2
