@@ -70,10 +70,10 @@ Imports System.ComponentModel
                 Me.hsScrollBar.Visible = True
                 Me.vsScrollBar.Minimum = 0
                 Me.hsScrollBar.Minimum = 0
-                ' Example: an 800x600 image in the 217x197 control gives 800-217-16 = 567 for this
-                ' Maximum and 600-197-16 = 387 below.
-                Me.hsScrollBar.Maximum = imPicture.Width - Me.Width - 16
-                Me.vsScrollBar.Maximum = imPicture.Height - Me.Height - 16
+                ' Example: an 800x600 image in the 217x197 control lets the value reach 800-(217-16) = 599
+                ' for this bar and 600-(197-16) = 419 for the one below.
+                Me.hsScrollBar.Maximum = imPicture.Width - (Me.Width - 16) + Me.hsScrollBar.LargeChange - 1
+                Me.vsScrollBar.Maximum = imPicture.Height - (Me.Height - 16) + Me.vsScrollBar.LargeChange - 1
                 ' Still assigned because RedrawPicture reads picPicture.Image as its source.
                 picPicture.Image = imPicture
                 RedrawPicture()
@@ -201,8 +201,8 @@ Imports System.ComponentModel
             ' Set the maximum for the scrollbar
             Try
                 ' Scroll mode only updates the limits here; nothing is redrawn.
-                Me.hsScrollBar.Maximum = imPicture.Width - Me.Width - 16
-                Me.vsScrollBar.Maximum = imPicture.Height - Me.Height - 16
+                Me.hsScrollBar.Maximum = imPicture.Width - (Me.Width - 16) + Me.hsScrollBar.LargeChange - 1
+                Me.vsScrollBar.Maximum = imPicture.Height - (Me.Height - 16) + Me.vsScrollBar.LargeChange - 1
             Catch
             End Try
         End If
@@ -216,7 +216,7 @@ Imports System.ComponentModel
         ' redraw the picture on the picturebox.
         If Not (bStretchImage) Then
             Try
-                Dim oGraph As Graphics = Me.CreateGraphics
+                Using oGraph As Graphics = Me.CreateGraphics
                 Dim rectDest, rectSrc As Rectangle
                 ' if the width of the picture is smaller than the width of the
                 ' box, no horizontal bar is needed
@@ -238,6 +238,7 @@ Imports System.ComponentModel
                 End If
                 ' Source and destination have the same size, so no scaling happens.
                 oGraph.DrawImage(picPicture.Image, rectDest, rectSrc, GraphicsUnit.Pixel)
+                End Using
             Catch
             End Try
         End If
