@@ -372,10 +372,20 @@
                 oRect.Height = selH + rectY
             End If
             If resizeRight Then
+                If Not resizeLeft Then oRect.X = selX
                 oRect.Width = selW - rectX
             End If
             If resizeBottom Then
+                If Not resizeTop Then oRect.Y = selY
                 oRect.Height = selH - rectY
+            End If
+            If oRect.Width < 0 Then
+                oRect.X += oRect.Width
+                oRect.Width = -oRect.Width
+            End If
+            If oRect.Height < 0 Then
+                oRect.Y += oRect.Height
+                oRect.Height = -oRect.Height
             End If
             ' Moving keeps the pointer's offset from the corner captured at mouse down.
             If bMove Then
