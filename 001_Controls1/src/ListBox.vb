@@ -64,8 +64,7 @@ Public Class ListBox
         oCursorStore = Me.Cursor
 
         FitToGridSize = New Point(10, 23)
-        ' A unique name is needed because the control is found among its siblings by Name, here
-        ' and in OnGotFocus.
+        ' A unique name is needed because the control is found among its siblings by Name here.
         If String.IsNullOrEmpty(Me.Name) Then Me.Name = System.Guid.NewGuid.ToString
         Me.Parent.Controls.Item(Me.Name).Select()
         Me.BringToFront()
@@ -177,11 +176,12 @@ Public Class ListBox
             Return bEditable
         End Get
         Set(ByVal value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = value
             If bEditable Then
                 ' The colour to restore when editing is switched off is taken here. It must be
                 ' read before the edit colour is painted.
-                oBackColor = Me.BackColor
+                If Not bWasEditable Then oBackColor = Me.BackColor
                 Me.BackColor = Color.LightBlue
             Else
                 Try
@@ -219,12 +219,12 @@ Public Class ListBox
         End Get
         Set(ByVal value As Boolean)
             bMark = value
-            ' While editing, a marked control is light blue and an unmarked one blue. Outside
+            ' While editing, a marked control is blue and an unmarked one light blue. Outside
             ' editing the stored colour comes back.
             If bEditable And bMark Then
-                Me.BackColor = Color.LightBlue
-            ElseIf bEditable Then
                 Me.BackColor = Color.Blue
+            ElseIf bEditable Then
+                Me.BackColor = Color.LightBlue
             Else
                 Me.BackColor = oBackColor
             End If
@@ -279,6 +279,7 @@ Public Class ListBox
                     Col.ToolTipText = Me.ToolTipText
                     Dim ProVi As New PropertyViewer(Col)
                     ProVi.ShowDialog()
+                    ProVi.Dispose()
                     Me.ToolTipText = Col.ToolTipText
                 End If
 
@@ -291,6 +292,7 @@ Public Class ListBox
                     Col.Size = Me.Size
                     Dim ProVi As New PropertyViewer(Col)
                     ProVi.ShowDialog()
+                    ProVi.Dispose()
                     Me.Text = Col.Text
                     Me.ToolTipText = Col.ToolTipText
                     ' This goes through the shadowing Location property, so the value snaps when
@@ -332,7 +334,8 @@ Public Class ListBox
                     Col.Code = Me.Code
                     Dim ProVi As New PropertyViewer(Col)
                     ProVi.ShowDialog()
-                    ' Renaming changes the key used by the sibling lookup in OnGotFocus.
+                    ProVi.Dispose()
+                    ' The name is written back as entered in the dialog.
                     Me.Name = Col.Name
                     Me.Text = Col.Text
                     Me.Anchor = Col.Anchor
@@ -367,9 +370,9 @@ Public Class ListBox
 
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         If Editable Then
-            If bMoving Then
+            If bMoving AndAlso FitToGrid Then
                 ' Snapping on release goes straight to the base location, uses the same rounding
-                ' and does not look at FitToGrid. Grid sizes of zero throw here as well.
+                ' and runs only when FitToGrid is set. Grid sizes of zero throw here as well.
                 MyBase.Location = New Point( _
                         CInt(Me.Location.X / FitToGridSize.X) * FitToGridSize.X, _
                         CInt(Me.Location.Y / FitToGridSize.Y) * FitToGridSize.Y)
@@ -498,6 +501,7 @@ Public Class ListBox
             If e.KeyCode = Keys.Delete Then
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso Control.ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -512,9 +516,7 @@ Public Class ListBox
 
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
         If Editable Then
-            ' The sibling lookup is by Name, so the name must be unique among the parent's
-            ' controls.
-            Me.Parent.Controls.Item(Me.Name).Select()
+            Me.Select()
             Me.BackColor = Color.LightCoral
         End If
         MyBase.OnGotFocus(e)
