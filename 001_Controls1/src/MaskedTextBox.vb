@@ -193,11 +193,12 @@ Public Class MaskedTextBox
             Return bEditable
         End Get
         Set(ByVal Value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = Value
             If bEditable Then
                 ' The current color is stored so it can be restored when edit mode ends. Setting
-                ' True again while already editable stores LightBlue as the color to restore.
-                oBackColor = BackColor
+                ' True again while already editable keeps the stored color.
+                If Not bWasEditable Then oBackColor = BackColor
                 BackColor = Color.LightBlue
             Else
                 Try
@@ -230,12 +231,12 @@ Public Class MaskedTextBox
         End Get
         Set(ByVal Value As Boolean)
             bMark = Value
-            ' While editable, a marked control turns LightBlue and an unmarked one turns Blue.
+            ' While editable, a marked control turns Blue and an unmarked one turns LightBlue.
             ' Outside edit mode the stored color returns.
             If bEditable And bMark Then
-                BackColor = Color.LightBlue
-            ElseIf bEditable Then
                 BackColor = Color.Blue
+            ElseIf bEditable Then
+                BackColor = Color.LightBlue
             Else
                 BackColor = oBackColor
             End If
@@ -349,6 +350,7 @@ Public Class MaskedTextBox
                     Dim sh As New PropertyViewer(prop)
 
                     sh.ShowDialog()
+                    sh.Dispose()
                     Me.ToolTipText = prop.ToolTipText
                 End If
             ElseIf ReducedEditable Then
@@ -360,6 +362,7 @@ Public Class MaskedTextBox
 
                     Dim sh As New PropertyViewer(prop)
                     sh.ShowDialog()
+                    sh.Dispose()
 
                     Me.ToolTipText = prop.ToolTipText
                     ' This goes through the shadowed Location, so the value is snapped when
@@ -410,9 +413,11 @@ Public Class MaskedTextBox
                     prop.PrimaryKey = Me.PrimaryKey
                     prop.PrimaryKeyIndex = Me.PrimaryKeyIndex
                     prop.Mask = Me.Mask
+                    prop.Code = Me.Code
                     Dim sh As New PropertyViewer(prop)
 
                     sh.ShowDialog()
+                    sh.Dispose()
 
                     ' OldName keeps the name from before the first rename. Later renames leave it
                     ' unchanged while it is non-empty.
@@ -428,6 +433,7 @@ Public Class MaskedTextBox
                     Me.PrimaryKey = prop.PrimaryKey
                     Me.PrimaryKeyIndex = prop.PrimaryKeyIndex
                     Me.Mask = prop.Mask
+                    Me.Code = prop.Code
                 End If
                 If e.Button = Windows.Forms.MouseButtons.Left Then
                     If ModifierKeys = Keys.Control Then
@@ -459,9 +465,9 @@ Public Class MaskedTextBox
 
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         If Editable Then
-            ' Every completed move is snapped to FitToGridSize, whatever FitToGrid says, because
-            ' this writes MyBase.Location and not the shadowed Location.
-            If bMoving Then MyBase.Location = New Point((CInt(Location.X / FitToGridSize.X) * FitToGridSize.X), (CInt(Location.Y / FitToGridSize.Y) * FitToGridSize.Y))
+            ' A completed move is snapped to FitToGridSize when FitToGrid is set. This writes
+            ' MyBase.Location and not the shadowed Location.
+            If bMoving AndAlso FitToGrid Then MyBase.Location = New Point((CInt(Location.X / FitToGridSize.X) * FitToGridSize.X), (CInt(Location.Y / FitToGridSize.Y) * FitToGridSize.Y))
             bMoving = False
             bResizing = False
             Me.Cursor = oCursorStore
@@ -586,6 +592,7 @@ Public Class MaskedTextBox
                 ' This needs a non-null Parent.
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -607,10 +614,9 @@ Public Class MaskedTextBox
 
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
         If Editable Then
-            ' The lookup by name needs a non-null Parent and a name present in its Controls.
             ' LightCoral marks the focused control and replaces any Mark color until focus is
             ' lost.
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             BackColor = Color.LightCoral
         End If
         MyBase.OnGotFocus(e)
