@@ -271,18 +271,20 @@ Public Class Panel
                     If Me.RightToLeft = Windows.Forms.RightToLeft.Yes Then
                         ' Right-to-left captions end 5 px before the right border. With Width 300
                         ' and text width 120, xPos is 175.
-                        xPos = Me.Width - CInt(Me.CreateGraphics.MeasureString(Me.Text, Me.Font).Width + 5)
+                        xPos = Me.Width - CInt(e.Graphics.MeasureString(Me.Text, Me.Font).Width + 5)
                     End If
                     ' Six white copies at X offsets 0 and −2 and Y offsets −1, 0 and 1 form a
                     ' halo. The final fore-color pass at xPos − 1 sits centred on them, keeping
                     ' the caption readable on glass.
-                    e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Color.White), New Point(xPos, 0))
-                    e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Color.White), New Point(xPos - 2, 0))
-                    e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Color.White), New Point(xPos, -1))
-                    e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Color.White), New Point(xPos - 2, -1))
-                    e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Color.White), New Point(xPos, 1))
-                    e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Color.White), New Point(xPos - 2, 1))
-                    e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor), New Point(xPos - 1, 0))
+                    e.Graphics.DrawString(Me.Text, Me.Font, Brushes.White, New Point(xPos, 0))
+                    e.Graphics.DrawString(Me.Text, Me.Font, Brushes.White, New Point(xPos - 2, 0))
+                    e.Graphics.DrawString(Me.Text, Me.Font, Brushes.White, New Point(xPos, -1))
+                    e.Graphics.DrawString(Me.Text, Me.Font, Brushes.White, New Point(xPos - 2, -1))
+                    e.Graphics.DrawString(Me.Text, Me.Font, Brushes.White, New Point(xPos, 1))
+                    e.Graphics.DrawString(Me.Text, Me.Font, Brushes.White, New Point(xPos - 2, 1))
+                    Using oForeBrush As New SolidBrush(Me.ForeColor)
+                        e.Graphics.DrawString(Me.Text, Me.Font, oForeBrush, New Point(xPos - 1, 0))
+                    End Using
                 End If
             End If
         End If
@@ -296,8 +298,9 @@ Public Class Panel
         oSettings.Size = Me.Size
         ' The dialog edits a copy. Its values are written back below whatever the dialog returns,
         ' and Location goes through the snapping setter.
-        Dim dlg As New PropertyViewer(oSettings)
-        dlg.ShowDialog()
+        Using dlg As New PropertyViewer(oSettings)
+            dlg.ShowDialog()
+        End Using
 
         Me.Anchor = oSettings.Anchor
         Me.Location = oSettings.Location
@@ -510,7 +513,7 @@ Public Property Glass() As Boolean
             Try
                 ' Options is offered only inside a Controls1 parent and is decided before the new
                 ' value is stored. A failure here leaves the items as they were.
-                If Not Me.Parent Is Nothing AndAlso Me.Parent.ToString.StartsWith("Controls1") Then
+                If (bTextOnlyEditable = False) AndAlso (bReducedEditable = False) AndAlso Not Me.Parent Is Nothing AndAlso Me.Parent.ToString.StartsWith("Controls1") Then
                     mnuOptions.Visible = True
                     tsOptions.Visible = True
                 Else
@@ -523,10 +526,11 @@ Public Property Glass() As Boolean
             If bEditable Then
                 ' Keeps the context menu that was active before editing, which the
                 ' TextOnlyEditable and ReducedEditable setters put back.
-                oContextMenuStripStore = Me.ContextMenuStrip
-                Me.ContextMenuStrip = cmsOptions
+                If Not Me.ContextMenuStrip Is cmsOptions Then oContextMenuStripStore = Me.ContextMenuStrip
+                If (bTextOnlyEditable = False) AndAlso (bReducedEditable = False) Then Me.ContextMenuStrip = cmsOptions
                 Me.BackColor = Color.LightGreen
             Else
+                If Me.ContextMenuStrip Is cmsOptions Then Me.ContextMenuStrip = oContextMenuStripStore
                 Me.BackColor = System.Windows.Forms.Control.DefaultBackColor
             End If
 
@@ -556,6 +560,7 @@ Public Property Glass() As Boolean
                 ' parent is a Controls1 control.
                 If (bReducedEditable = False) Then
                     If Editable = True Then
+                        Me.ContextMenuStrip = cmsOptions
                         If Not Me.Parent Is Nothing AndAlso Me.Parent.ToString.StartsWith("Controls1") Then
                             mnuOptions.Visible = True
                             tsOptions.Visible = True
@@ -580,6 +585,7 @@ Public Property Glass() As Boolean
             Else
                 If (bTextOnlyEditable = False) Then
                     If Editable = True Then
+                        Me.ContextMenuStrip = cmsOptions
                         If Not Me.Parent Is Nothing AndAlso Me.Parent.ToString.StartsWith("Controls1") Then
                             mnuOptions.Visible = True
                             tsOptions.Visible = True
@@ -715,8 +721,7 @@ Public Property TranslateDeleteQuestion() As String
     End Sub
     Protected Overrides Sub OnMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
         If bEditable = True Then
-            ' Requires a parent and a Name that the parent's Controls can find.
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             If TextOnlyEditable = False Then
                 ' In reduced mode a right press opens the location and size dialog directly.
                 ' Moving and resizing stay available.
@@ -726,8 +731,9 @@ Public Property TranslateDeleteQuestion() As String
 
                         oSettings.Location = Me.Location
                         oSettings.Size = Me.Size
-                        Dim dlg As New PropertyViewer(oSettings)
-                        dlg.ShowDialog()
+                        Using dlg As New PropertyViewer(oSettings)
+                            dlg.ShowDialog()
+                        End Using
 
                         Me.Location = oSettings.Location
                         Me.Size = oSettings.Size
@@ -813,9 +819,9 @@ Public Property TranslateDeleteQuestion() As String
     End Sub
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         If (Me.Editable = True) Then
-            If bMoving Then
+            If bMoving AndAlso FitToGrid Then
                 Try
-                    ' Only a finished move is snapped, and it snaps whatever FitToGrid says.
+                    ' Only a finished move is snapped, and only when FitToGrid is set.
                     ' MyBase.Location is written directly, so the rounding is done here and not by
                     ' the shadowed setter. A zero grid size throws inside this Try, and the
                     ' dragged position is then kept.
@@ -923,9 +929,9 @@ Public Property TranslateDeleteQuestion() As String
                             End If
                         Else
                             If bLeftEdge Then
-                                ' Both horizontal flags are true only when Width is 10 or less,
-                                ' since |X| ≤ 3 and |X − Width| ≤ 7 must then hold together.
-                                If bRightEdge Then
+                                ' The top-left corner takes the same diagonal cursor as the
+                                ' bottom-right one.
+                                If bTopEdge Then
                                     Me.Cursor = Cursors.SizeNWSE
                                 ElseIf bBottomEdge Then
                                     Me.Cursor = Cursors.SizeNESW
@@ -1018,7 +1024,7 @@ Public Property TranslateDeleteQuestion() As String
                             End If
                         Else
                             If bLeftEdge Then
-                                If bRightEdge Then
+                                If bTopEdge Then
                                     Me.Cursor = Cursors.SizeNWSE
                                 ElseIf bBottomEdge Then
                                     Me.Cursor = Cursors.SizeNESW
@@ -1056,13 +1062,14 @@ Public Property TranslateDeleteQuestion() As String
 
                     If e.KeyCode = Keys.Delete Then
                         If TranslateDeleteQuestion <> "" Then
-                            ' Defaults to Cancel. Controls.Remove detaches the panel without
-                            ' disposing it.
+                            ' Defaults to Cancel. A removed panel is disposed.
                             If MessageBox.Show(TranslateDeleteQuestion, Me.Text, MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
                                 Me.Parent.Controls.Remove(Me)
+                                Me.Dispose()
                             End If
                         Else
                             Me.Parent.Controls.Remove(Me)
+                            Me.Dispose()
                         End If
                         ' The key is consumed even when the user cancels the delete.
                         e.Handled = True
@@ -1106,9 +1113,8 @@ Public Property TranslateDeleteQuestion() As String
     End Sub
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
         If Editable = True Then
-            ' In edit mode focus is routed through the parent's name lookup, the same way as on
-            ' mouse down.
-            Me.Parent.Controls(Me.Name).Select()
+            ' In edit mode the panel selects itself, the same way as on mouse down.
+            Me.Select()
         End If
         MyBase.OnGotFocus(e)
 
