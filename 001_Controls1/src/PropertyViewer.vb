@@ -182,7 +182,7 @@ Public Class PropertyViewer
 
         Copy2Clipbopard = False
         Move2Clipbopard = True
-        CopyTabPage2Clipbopard = True
+        CopyTabPage2Clipbopard = False
 
     End Sub
 

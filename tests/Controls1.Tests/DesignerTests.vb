@@ -114,7 +114,7 @@ Public Class DesignerTests
             For i = 1 To 3 : Click(oViewer, "pbLeft") : Next
             Assert.Equal(0, oViewer.ActualTabPageIndex)
             Click(oViewer, "pbCut")
-            Assert.True(oViewer.Move2Clipbopard AndAlso oViewer.CopyTabPage2Clipbopard AndAlso Not oViewer.Copy2Clipbopard)
+            Assert.True(oViewer.Move2Clipbopard AndAlso Not oViewer.CopyTabPage2Clipbopard AndAlso Not oViewer.Copy2Clipbopard)
             Click(oViewer, "pbCopy")
             Assert.True(oViewer.Copy2Clipbopard AndAlso Not oViewer.Move2Clipbopard AndAlso Not oViewer.CopyTabPage2Clipbopard)
             Click(oViewer, "pbAddTabPage")
