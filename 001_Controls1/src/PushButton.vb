@@ -311,8 +311,7 @@ Public Class PushButton
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         If System.String.IsNullOrEmpty(Me.Name) Then
             ' A newly created button has no name. A GUID gives it one that the key lookup below
-            ' and in OnGotFocus can find, since Controls.Item returns Nothing for an empty or
-            ' unknown key.
+            ' can find, since Controls.Item returns Nothing for an empty or unknown key.
             Me.Name = System.Guid.NewGuid().ToString()
         End If
 
@@ -1145,11 +1144,12 @@ Public Class PushButton
             Return bEditable
         End Get
         Set(ByVal value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = value
-            ' The saved color is whatever BackColor is at this moment. It is the non-edit color
-            ' only if edit mode was off before.
+            ' The color is saved only when edit mode was off before, so it is the non-edit
+            ' color.
             If bEditable Then
-                oBackColor = Me.BackColor
+                If Not bWasEditable Then oBackColor = Me.BackColor
                 Me.BackColor = System.Drawing.Color.LightBlue
             Else
                 Try
@@ -1454,6 +1454,7 @@ Public Class PushButton
                     Dim oPropertyViewer As PropertyViewer = New PropertyViewer(oSettings)
                     ' Values are copied back once the modal dialog closes, however it was closed.
                     oPropertyViewer.ShowDialog()
+                    oPropertyViewer.Dispose()
                     Me.Text = oSettings.Text
                     Me.ToolTipText = oSettings.ToolTipText
                 End If
@@ -1468,6 +1469,7 @@ Public Class PushButton
                     oSettingsRe.Size = Me.Size
                     Dim oPropertyViewer As PropertyViewer = New PropertyViewer(oSettingsRe)
                     oPropertyViewer.ShowDialog()
+                    oPropertyViewer.Dispose()
                     Me.Text = oSettingsRe.Text
                     Me.ToolTipText = oSettingsRe.ToolTipText
                     ' Goes through the shadowed Location, so the dialog's value is snapped when
@@ -1525,6 +1527,7 @@ Public Class PushButton
                     oSettings.UserdefindPicture = Me.UserdefindPicture
                     Dim oPropertyViewer As PropertyViewer = New PropertyViewer(oSettings)
                     oPropertyViewer.ShowDialog()
+                    oPropertyViewer.Dispose()
                     Me.Text = oSettings.Text
                     Me.Anchor = oSettings.Anchor
                     Me.Location = oSettings.Location
@@ -1546,7 +1549,9 @@ Public Class PushButton
                     If Me.Picture = ePicture.Userdefind Then
                         If Not Me.UserdefindPicture Is Nothing AndAlso Not Me.UserdefindPicture.Trim() = "" Then
                             Try
-                                Me.Image = Image.FromFile(Me.UserdefindPicture)
+                                Using oLoaded As Image = Image.FromFile(Me.UserdefindPicture)
+                                    Me.Image = New Bitmap(oLoaded)
+                                End Using
                             Catch
                             End Try
                         End If
@@ -1584,9 +1589,9 @@ Public Class PushButton
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
 
         If Me.Editable Then
-            If bMoving Then
-                ' After a move the button always snaps to the grid, even with FitToGrid off,
-                ' because this writes MyBase.Location directly. The rounding is the same as in the
+            If bMoving AndAlso FitToGrid Then
+                ' After a move the button snaps to the grid when FitToGrid is on. This writes
+                ' MyBase.Location directly. The rounding is the same as in the
                 ' Location setter: with step (10, 23), a drop at (104, 50) lands on (100, 46). A
                 ' resize is not snapped.
                 MyBase.Location = New Point(CInt(Me.Location.X / FitToGridSize.X) * FitToGridSize.X, CInt(Me.Location.Y / FitToGridSize.Y) * FitToGridSize.Y)
@@ -1722,10 +1727,11 @@ Public Class PushButton
         ' handler.
         If Me.Editable And (Not Me.TextOnlyEditable AndAlso Not Me.ReducedEditable) Then
             If e.KeyCode = Keys.Delete Then
-                ' Removes the button from its parent without disposing it, after which Parent is
-                ' Nothing.
+                ' Removes the button from its parent, after which Parent is Nothing, and disposes
+                ' it.
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso System.Windows.Forms.Control.ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -1741,10 +1747,7 @@ Public Class PushButton
 
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
         If Me.Editable Then
-            ' Looks the button up by Name in the parent. Name must be set and must not be shared
-            ' with an earlier sibling for this to select this button, and Parent must not be
-            ' Nothing.
-            Me.Parent.Controls.Item(Me.Name).Select()
+            Me.Select()
             ' The focus color overrides the edit and mark colors until focus leaves.
             Me.BackColor = Color.LightCoral
         End If
