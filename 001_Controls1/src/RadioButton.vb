@@ -91,9 +91,9 @@ Partial Public Class RadioButton
             Dim oControl As Controls1.RadioButton = TryCast(oItem, Controls1.RadioButton)
             If oControl IsNot Nothing Then
                 ' Me is already in the collection but its GroupName is still Nothing, so it is
-                ' skipped. The first other RadioButton with a non-Nothing GroupName supplies the
+                ' skipped. The first other RadioButton with a non-empty GroupName supplies the
                 ' name.
-                If oControl.GroupName IsNot Nothing OrElse Not String.IsNullOrEmpty(oControl.GroupName) Then
+                If Not String.IsNullOrEmpty(oControl.GroupName) Then
                     Me.GroupName = oControl.GroupName
                     Exit For
                 End If
@@ -447,9 +447,10 @@ Partial Public Class RadioButton
         Set(ByVal bValue As Boolean)
             ' The current BackColor is stored before tinting so that leaving edit mode can put it
             ' back.
+            Dim bWasEditable As Boolean = bEditable
             bEditable = bValue
             If bEditable Then
-                oBackColor = Me.BackColor
+                If Not bWasEditable Then oBackColor = Me.BackColor
                 Me.BackColor = Color.LightBlue
             Else
                 Try
@@ -487,6 +488,7 @@ Partial Public Class RadioButton
                     ' The dialog is modal. The edited copy is written back once it closes, however
                     ' it was closed.
                     PropertyViewer1.ShowDialog()
+                    PropertyViewer1.Dispose()
                     Me.Text = oSettingsText.Text
                     Me.ToolTipText = oSettingsText.ToolTipText
                 End If
@@ -499,6 +501,7 @@ Partial Public Class RadioButton
                     oSettingsText.Size = Me.Size
                     Dim PropertyViewer1 As New PropertyViewer(oSettingsText)
                     PropertyViewer1.ShowDialog()
+                    PropertyViewer1.Dispose()
                     Me.Text = oSettingsText.Text
                     Me.ToolTipText = oSettingsText.ToolTipText
                     ' This goes through the shadowed setter, so snapping applies when FitToGrid is
@@ -545,6 +548,7 @@ Partial Public Class RadioButton
                     oSettings.Code = Me.Code
                     Dim PropertyViewer1 As New PropertyViewer(oSettings)
                     PropertyViewer1.ShowDialog()
+                    PropertyViewer1.Dispose()
                     ' Only the name before the first rename is kept in OldName. This must run
                     ' before Name is overwritten below.
                     If Me.Name <> oSettings.Name Then
@@ -561,13 +565,13 @@ Partial Public Class RadioButton
                     Me.Checked = oSettings.Checked
                     Me.Valence = oSettings.Valence
                     Me.Code = oSettings.Code
-                    ' Me is in Parent.Controls too. A non-Nothing GroupName qualifies even when
-                    ' empty.
+                    ' Me is in Parent.Controls too. Only a non-empty GroupName qualifies, so Me
+                    ' is skipped.
                     If String.IsNullOrEmpty(Me.GroupName) Then
                         For Each oItem As Object In Me.Parent.Controls
                             Dim oControl As Controls1.RadioButton = TryCast(oItem, Controls1.RadioButton)
                             If oControl IsNot Nothing Then
-                                If oControl.GroupName IsNot Nothing OrElse Not String.IsNullOrEmpty(oControl.GroupName) Then
+                                If Not String.IsNullOrEmpty(oControl.GroupName) Then
                                     Me.GroupName = oControl.GroupName
                                     Exit For
                                 End If
@@ -615,9 +619,9 @@ Partial Public Class RadioButton
 
     Protected Overrides Sub OnMouseUp(e As System.Windows.Forms.MouseEventArgs)
         If Me.Editable Then
-            If bMoving Then
+            If bMoving AndAlso FitToGrid Then
                 ' The drop position is rounded to FitToGridSize using the same arithmetic as the
-                ' Location setter, whatever FitToGrid holds.
+                ' Location setter, when FitToGrid is set.
                 MyBase.Location = New Point( _
               CInt(Me.Location.X / FitToGridSize.X) * FitToGridSize.X, _
               CInt(Me.Location.Y / FitToGridSize.Y) * FitToGridSize.Y)
@@ -712,7 +716,7 @@ Partial Public Class RadioButton
                     End If
                 Else
                     If bLeftEdge Then
-                        If bRightEdge Then
+                        If bTopEdge Then
                             Me.Cursor = Cursors.SizeNWSE
                         ElseIf bBottomEdge Then
                             Me.Cursor = Cursors.SizeNESW
@@ -749,6 +753,7 @@ Partial Public Class RadioButton
                 Me.Parent.Controls.Remove(Me)
                 ' After removal Parent is Nothing, so nothing after this may use it.
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = System.Windows.Forms.Keys.C AndAlso System.Windows.Forms.Control.ModifierKeys = Keys.Control Then
                 'copies the control to the clipboard
                 CopyPasteControls.CopyControl2ClipBoard(Me)
@@ -768,7 +773,7 @@ Partial Public Class RadioButton
         If Me.Editable Then
             ' The focused control shows LightCoral. LostFocus sets LightBlue even when the control
             ' is marked.
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             Me.BackColor = Color.LightCoral
         End If
         MyBase.OnGotFocus(e)
@@ -800,13 +805,15 @@ Partial Public Class RadioButton
             ' Ampersands are stripped because DrawString would print them. White copies one pixel
             ' left and right at three heights, then one foreground copy at x 16 y 2, give a halo
             ' that stays readable on glass.
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New Drawing.SolidBrush(Color.White), New Point(17, 2))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New Drawing.SolidBrush(Color.White), New Point(15, 2))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New Drawing.SolidBrush(Color.White), New Point(17, 1))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New Drawing.SolidBrush(Color.White), New Point(15, 1))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New Drawing.SolidBrush(Color.White), New Point(17, 3))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New Drawing.SolidBrush(Color.White), New Point(15, 3))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, New Drawing.SolidBrush(Me.ForeColor), New Point(16, 2))
+            Using oHalo As New Drawing.SolidBrush(Color.White), oFore As New Drawing.SolidBrush(Me.ForeColor)
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oHalo, New Point(17, 2))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oHalo, New Point(15, 2))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oHalo, New Point(17, 1))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oHalo, New Point(15, 1))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oHalo, New Point(17, 3))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oHalo, New Point(15, 3))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), Me.Font, oFore, New Point(16, 2))
+            End Using
         End If
     End Sub
 
