@@ -71,8 +71,8 @@ Public Class Statusbar
 
         Me.oCursorStore = Me.Cursor
         Me.FitToGridSize = New Point(10, 23)
-        ' The next line and OnGotFocus look this control up in Parent.Controls by name, so the
-        ' name must be non-empty.
+        ' The next line looks this control up in Parent.Controls by name, so the name must be
+        ' non-empty.
         If String.IsNullOrEmpty(Me.Name) Then Me.Name = System.Guid.NewGuid().ToString
         Me.Parent.Controls(Me.Name).Select()
         Me.BringToFront()
@@ -200,11 +200,12 @@ Public Class Statusbar
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)> _
     Property Editable() As Boolean
         Set(ByVal Value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = Value
             If bEditable Then
                 ' The color in effect before editing is kept here. It is put back when Editable is
                 ' cleared, or when Mark changes outside edit mode.
-                oBackColor = Me.BackColor
+                If Not bWasEditable Then oBackColor = Me.BackColor
                 Me.BackColor = Color.LightBlue
             Else
                 Try
@@ -240,10 +241,10 @@ Public Class Statusbar
         Set(ByVal Value As Boolean)
             bMark = Value
             If Me.bEditable And Me.bMark Then
-                Me.BackColor = Color.LightBlue
+                Me.BackColor = Color.Blue
             Else
                 If Me.bEditable Then
-                    Me.BackColor = Color.Blue
+                    Me.BackColor = Color.LightBlue
                 Else
                     Me.BackColor = oBackColor
                 End If
@@ -327,6 +328,7 @@ Public Class Statusbar
                     oSettings.ToolTipText = Me.ToolTipText
                     oPropertyViewer = New PropertyViewer(oSettings)
                     oPropertyViewer.ShowDialog()
+                    oPropertyViewer.Dispose()
                     Me.Text = oSettings.Text
                     Me.ToolTipText = oSettings.ToolTipText
                     Exit Sub
@@ -341,6 +343,7 @@ Public Class Statusbar
                     oSettings.Size = Me.Size
                     oPropertyViewer = New PropertyViewer(oSettings)
                     oPropertyViewer.ShowDialog()
+                    oPropertyViewer.Dispose()
                     Me.Text = oSettings.Text
                     Me.ToolTipText = oSettings.ToolTipText
                     ' Goes through the Location property, so the value from the dialog is snapped
@@ -386,7 +389,8 @@ Public Class Statusbar
                     oSettings.Size = Me.Size
                     oPropertyViewer = New PropertyViewer(oSettings)
                     oPropertyViewer.ShowDialog()
-                    ' A new name changes the key used by the Parent.Controls lookup in OnGotFocus.
+                    oPropertyViewer.Dispose()
+                    ' The name is written back as entered in the dialog.
                     Me.Name = oSettings.Name
                     Me.Text = oSettings.Text
                     Me.Anchor = oSettings.Anchor
@@ -424,8 +428,8 @@ Public Class Statusbar
 
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         If Me.Editable Then
-            If bMoving Then
-                ' The drop snaps to FitToGridSize whether or not FitToGrid is set. It writes
+            If bMoving AndAlso Me.FitToGrid Then
+                ' The drop snaps to FitToGridSize when FitToGrid is set. It writes
                 ' MyBase.Location, so the rounding is done here and not by the Location setter.
                 MyBase.Location = New Point(CInt(CInt(Me.Location.X / Me.FitToGridSize.X) * Me.FitToGridSize.X), _
                                             CInt(CInt(Me.Location.Y / Me.FitToGridSize.Y) * Me.FitToGridSize.Y))
@@ -523,7 +527,7 @@ Public Class Statusbar
                     End If
                 Else
                     If bLeftEdge Then
-                        If bRightEdge Then
+                        If bTopEdge Then
                             Cursor = Cursors.SizeNWSE
                         ElseIf bBottomEdge Then
                             Cursor = Cursors.SizeNESW
@@ -558,6 +562,7 @@ Public Class Statusbar
             If e.KeyCode = Keys.Delete Then
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso Control.ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -577,7 +582,7 @@ Public Class Statusbar
     ''' </summary>
     Protected Overrides Sub OnGotFocus(ByVal E As System.EventArgs)
         If Me.Editable Then
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             Me.BackColor = Color.LightCoral
         End If
         MyBase.OnGotFocus(E)
