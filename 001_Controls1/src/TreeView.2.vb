@@ -697,11 +697,12 @@ Partial Public Class TreeView
             Return bEditable
         End Get
         Set(ByVal value As Boolean)
-            ' The colour to restore is captured on each switch to True.
+            ' The colour to restore is captured on each switch from False to True.
+            Dim bWasEditable As Boolean = bEditable
             bEditable = value
 
             If bEditable Then
-                oBackColor = Me.BackColor
+                If Not bWasEditable Then oBackColor = Me.BackColor
                 Me.BackColor = Color.LightBlue
             Else
                 Me.BackColor = oBackColor
@@ -746,9 +747,9 @@ Partial Public Class TreeView
             ' Ctrl+click in edit mode toggles this. Outside edit mode the colour stored by
             ' Editable comes back.
             If bEditable And bMark Then
-                Me.BackColor = Color.LightBlue
-            ElseIf bEditable Then
                 Me.BackColor = Color.Blue
+            ElseIf bEditable Then
+                Me.BackColor = Color.LightBlue
             Else
                 Me.BackColor = oBackColor
             End If
@@ -861,8 +862,7 @@ Partial Public Class TreeView
         Me.TreeViewMode = eTreeMode.Normal
         Me.FitToGridSize = New Point(10, 23)
 
-        ' A name is needed because the control looks itself up in its parent by Name, here and
-        ' in OnGotFocus.
+        ' A name is needed because the control looks itself up in its parent by Name here.
         If String.IsNullOrEmpty(Me.Name) Then
             Me.Name = Guid.NewGuid.ToString
         End If
@@ -1102,9 +1102,8 @@ Partial Public Class TreeView
     Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
 
         If Me.Editable Then
-            ' Requires a unique, non-empty Name among the siblings. LightCoral marks the
-            ' focused control, and OnLostFocus turns it back to LightBlue.
-            Me.Parent.Controls(Me.Name).Select()
+            ' LightCoral marks the focused control, and OnLostFocus turns it back to LightBlue.
+            Me.Select()
             Me.BackColor = Color.LightCoral
         End If
 
@@ -1165,6 +1164,7 @@ Partial Public Class TreeView
                     oText.ToolTipText = Me.ToolTipText
                     Dim oViewer As New PropertyViewer(oText)
                     oViewer.ShowDialog()
+                    oViewer.Dispose()
                     Me.ToolTipText = oText.ToolTipText
 
                 End If
@@ -1182,6 +1182,7 @@ Partial Public Class TreeView
 
                     Dim oViewer As New PropertyViewer(oSettingsReduced)
                     oViewer.ShowDialog()
+                    oViewer.Dispose()
 
                     Me.Text = oSettingsReduced.Text
                     Me.ToolTipText = oSettingsReduced.ToolTipText
@@ -1244,6 +1245,7 @@ Partial Public Class TreeView
                     oSettings.Size = Me.Size
                     Dim oViewer As New PropertyViewer(oSettings)
                     oViewer.ShowDialog()
+                    oViewer.Dispose()
 
                     Me.Name = oSettings.Name
                     Me.Text = oSettings.Text
@@ -1331,10 +1333,10 @@ Partial Public Class TreeView
 
         If Me.Editable Then
 
-            If bMoving = True Then
+            If bMoving = True AndAlso FitToGrid = True Then
 
 
-                ' Snapping after a drag uses FitToGridSize whether or not FitToGrid is set;
+                ' Snapping after a drag uses FitToGridSize when FitToGrid is set;
                 ' resizing is not snapped.
                 MyBase.Location = New Point(CInt(Me.Location.X / FitToGridSize.X) * FitToGridSize.X, CInt(Me.Location.Y / FitToGridSize.Y) * FitToGridSize.Y)
 
@@ -1742,11 +1744,11 @@ Partial Public Class TreeView
 
         ' The LabelEdit test keeps a second double-click from restarting an open edit. In
         ' multiselect mode SelectedNode is the focus node.
-        If Me.AllowUserRenameNode AndAlso MyBase.LabelEdit = False Then
+        If Me.AllowUserRenameNode AndAlso MyBase.LabelEdit = False AndAlso SelectedNode IsNot Nothing Then
             MyBase.LabelEdit = True
             SelectedNode.BeginEdit()
             RaiseEvent NodeBeginRename(Me, SelectedNode)
-        ElseIf Me.AllowUserRenameEndNode AndAlso MyBase.LabelEdit = False AndAlso SelectedNode.Nodes.Count = 0 Then
+        ElseIf Me.AllowUserRenameEndNode AndAlso MyBase.LabelEdit = False AndAlso SelectedNode IsNot Nothing AndAlso SelectedNode.Nodes.Count = 0 Then
             MyBase.LabelEdit = True
             SelectedNode.BeginEdit()
             RaiseEvent NodeBeginRename(Me, SelectedNode)
@@ -1765,6 +1767,7 @@ Partial Public Class TreeView
             If e.KeyCode = Keys.Delete Then
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso System.Windows.Forms.Control.ModifierKeys = Keys.Control Then
                 Call CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -1856,7 +1859,7 @@ Partial Public Class TreeView
                             End If
                         Else
                             If Me.Nodes.Count > 0 Then
-                                Dim oTreeNode As System.Windows.Forms.TreeNode = Me.Nodes(0).LastNode
+                                Dim oTreeNode As System.Windows.Forms.TreeNode = Me.Nodes(Me.Nodes.Count - 1)
                                 Do While oTreeNode.IsExpanded AndAlso oTreeNode.LastNode IsNot Nothing
                                     oTreeNode = oTreeNode.LastNode
                                 Loop
@@ -2169,7 +2172,9 @@ Partial Public Class TreeView
             If AllowUserDeleteSubNodes Then
                 Try
                     If System.Windows.Forms.Control.ModifierKeys = Keys.Shift AndAlso e.KeyCode = Keys.Delete Then
-                        For Each oTreeNode As System.Windows.Forms.TreeNode In SelectedNode.Nodes
+                        Dim aoSubNodes(SelectedNode.Nodes.Count - 1) As System.Windows.Forms.TreeNode
+                        SelectedNode.Nodes.CopyTo(aoSubNodes, 0)
+                        For Each oTreeNode As System.Windows.Forms.TreeNode In aoSubNodes
                             Me.Nodes.Remove(oTreeNode)
                             RaiseEvent NodeDelete(Me, oTreeNode)
                         Next
@@ -2569,12 +2574,12 @@ Partial Public Class TreeView
                             Dim aAlternateDataStreams As System.Collections.Generic.List(Of String) = ListADS(oTreeNode.FullPath.Replace("\\", "\"))
 
                             If aAlternateDataStreams.Count > 0 Then
+                                Dim sFolder As String = oTreeNode.FullPath
                                 For Each sFileADS In aAlternateDataStreams
-                                    Dim sFolder As String = oTreeNode.FullPath
                                     ' Streams on a drive root become extra root nodes placed
                                     ' after the drive.
-                                    oTreeNode = MyBase.Nodes.Add(oTreeNode.FullPath & " | " & sFileADS, oTreeNode.FullPath & " | " & sFileADS)
-                                    oTreeNode.Tag = oTreeNode.FullPath & " | " & sFileADS
+                                    oTreeNode = MyBase.Nodes.Add(sFolder & " | " & sFileADS, sFolder & " | " & sFileADS)
+                                    oTreeNode.Tag = sFolder & " | " & sFileADS
                                     oTreeNode.SelectedImageKey = sFolder
                                     oTreeNode.StateImageKey = sFolder
                                     oTreeNode.ImageKey = sFolder
@@ -2630,10 +2635,10 @@ Partial Public Class TreeView
                         Dim aAlternateDataStreams As System.Collections.Generic.List(Of String) = ListADS(oTreeNode.FullPath.Replace("\\", "\"))
 
                         If aAlternateDataStreams.Count > 0 Then
+                            Dim sFolder As String = oTreeNode.FullPath
                             For Each sFileADS In aAlternateDataStreams
-                                Dim sFolder As String = oTreeNode.FullPath
-                                oTreeNode = MyBase.Nodes.Add(oTreeNode.FullPath & " | " & sFileADS, oTreeNode.FullPath & " | " & sFileADS)
-                                oTreeNode.Tag = oTreeNode.FullPath & " | " & sFileADS
+                                oTreeNode = MyBase.Nodes.Add(sFolder & " | " & sFileADS, sFolder & " | " & sFileADS)
+                                oTreeNode.Tag = sFolder & " | " & sFileADS
                                 oTreeNode.SelectedImageKey = sFolder
                                 oTreeNode.StateImageKey = sFolder
                                 oTreeNode.ImageKey = sFolder
@@ -2918,6 +2923,9 @@ Partial Public Class TreeView
                 BackupSeek(hFile, &HFFFFFFFF, &HFFFFFFFF, lowBytesSeeked, _
                            highBytesSeeked, lContext)
             Loop While lBytesRead > 0
+            If lContext <> IntPtr.Zero Then
+                BackupRead_Header(hFile, title, 0, lBytesRead, True, False, lContext)
+            End If
             CloseHandle(hFile)
         End If
         Return aAlternateDataStreams
