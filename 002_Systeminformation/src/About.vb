@@ -213,12 +213,16 @@ Public Class About
 		Dim penNr As New Pen(SystemColors.ControlLightLight)
 		oGrafics.DrawLine(penNr, 1, 1, Me.Width, 1)
 		oGrafics.DrawLine(penNr, 1, 1, 1, Me.Height - 2)
+		penNr.Dispose()
 		penNr = New Pen(SystemColors.ControlDark)
 		oGrafics.DrawLine(penNr, 1, Me.Height - 2, Me.Width - 1, Me.Height - 2)
 		oGrafics.DrawLine(penNr, Me.Width - 2, 1, Me.Width - 2, Me.Height - 2)
+		penNr.Dispose()
 		penNr = New Pen(SystemColors.ControlDarkDark)
 		oGrafics.DrawLine(penNr, 0, Me.Height - 1, Me.Width, Me.Height - 1)
 		oGrafics.DrawLine(penNr, Me.Width - 1, 0, Me.Width - 1, Me.Height - 1)
+		penNr.Dispose()
+		oGrafics.Dispose()
 
 	End Sub
 	Public Function TextLine(ByVal nLength As Integer) As String
