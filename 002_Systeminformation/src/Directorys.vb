@@ -204,14 +204,14 @@ Friend NotInheritable Class Directorys
                     If asFolder.Length - 1 > 2 Then
                         Dim sFolderNew As String = asFolder(0)
                         For i As Integer = 1 To asFolder.Length - 1
-                            sFolderNew &= asFolder(i)
+                            sFolderNew = System.IO.Path.Combine(sFolderNew, asFolder(i))
                             If Not ExistFolder(sFolderNew) Then
                                 ' Each missing level is created by a separate process, and Start
                                 ' returns without waiting for it to finish.
                                 Using p As New Process
 
-                                    p.StartInfo.FileName = "MKDIR"
-                                    p.StartInfo.Arguments = sFolderNew
+                                    p.StartInfo.FileName = "cmd.exe"
+                                    p.StartInfo.Arguments = "/c MKDIR """ & sFolderNew & """"
                                     p.StartInfo.WindowStyle = ProcessWindowStyle.Normal
                                     p.Start()
                                 End Using
@@ -278,7 +278,7 @@ Friend NotInheritable Class Directorys
             Dim i As Integer = 0
             Dim Temp As String
             If nfolder > 1 Then
-                Do Until i = nfolder Or i = nfolder - 1
+                Do Until i >= nfolder
                     Temp = asOut(i)
                     asOut(i) = asOut(nfolder)
                     asOut(nfolder) = Temp
@@ -447,6 +447,7 @@ Friend NotInheritable Class Directorys
         If bSubfolder Then
             Dim nOldCount As Integer
             For Each sSubfolder As String In GetDirectoryInDirectory(sFolder)
+                If sSubfolder = "" Then Continue For
                 asSubfolder = GetDirectoryInDirectory(sSubfolder, True)
                 nOldCount = asReturn.Length - 1
                 If asSubfolder.Length - 1 >= 0 Then
@@ -492,7 +493,7 @@ Friend NotInheritable Class Directorys
                     Return True
                 End If
                 If Not System.IO.Directory.Exists(sDestination) Then
-                    CreateFolder(sDestination)
+                    CreateFolder(GetParentDirectory(sDestination))
                 End If
                 System.IO.Directory.Move(sSource, sDestination)
                 Return True
