@@ -22,6 +22,10 @@ Friend NotInheritable Class Files
 
         Try
 
+            If Not ExistFile(sFileName) Then
+                Return False
+            End If
+
             If (GetFileData(sFileName).tAttributes And IO.FileAttributes.Directory) = IO.FileAttributes.Directory Then
                 Return False
             End If
@@ -118,16 +122,15 @@ Friend NotInheritable Class Files
 
         If ExistFile(sSource) Then
 
-            If bOverwrite Then
-                If ExistFile(sDestination) Then
-                    ' File.Move throws when the destination already exists, so it is deleted first
-                    ' when overwriting.
-                    System.IO.File.Delete(sDestination)
-                End If
-            End If
-
             Try
-                IO.File.Move(sSource, sDestination)
+                If bOverwrite AndAlso ExistFile(sDestination) Then
+                    ' File.Move throws when the destination already exists, so when overwriting
+                    ' the source is copied over it and then deleted.
+                    System.IO.File.Copy(sSource, sDestination, True)
+                    System.IO.File.Delete(sSource)
+                Else
+                    IO.File.Move(sSource, sDestination)
+                End If
 
                 Return ExistFile(sDestination)
 
