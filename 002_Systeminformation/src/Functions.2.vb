@@ -28,12 +28,12 @@ Partial Friend Class Functions
 	Public Shared Function ScreenShot(ByVal oForm As System.Windows.Forms.Form, ByVal oGrid As System.Windows.Forms.DataGridView, Optional ByVal sFile As String = "", Optional ByVal oFormat As System.Drawing.Imaging.ImageFormat = Nothing) As System.Drawing.Bitmap
 
 		' The bitmap has the grid's size, but the copy starts at the form's left edge plus the
-		' grid's Left, and at the top of the client area below the caption. The grid's Top is not
-		' added. Example: a form at 100,50 with grid Left 10, a 2x2 3D border and a 22 caption
+		' grid's Left, and at the top of the client area below the caption. The grid's Top is
+		' added as well. Example: a form at 100,50 with grid Left 10 and Top 0, a 2x2 3D border and a 22 caption
 		' gives the source point 112,74.
 		Dim oBmp As New System.Drawing.Bitmap(oGrid.Width, oGrid.Height)
 		Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(oBmp)
-        g.CopyFromScreen(oForm.Left + oGrid.Left + Windows.Forms.SystemInformation.Border3DSize.Width, oForm.Top + Windows.Forms.SystemInformation.Border3DSize.Height + Windows.Forms.SystemInformation.CaptionHeight, 0, 0, oBmp.Size)
+        g.CopyFromScreen(oForm.Left + oGrid.Left + Windows.Forms.SystemInformation.Border3DSize.Width, oForm.Top + oGrid.Top + Windows.Forms.SystemInformation.Border3DSize.Height + Windows.Forms.SystemInformation.CaptionHeight, 0, 0, oBmp.Size)
 
 		' The Graphics is released before saving. The returned bitmap belongs to the caller.
 		g.Dispose()
@@ -58,6 +58,7 @@ Partial Friend Class Functions
 	<Security.Permissions.SecurityPermission(Security.Permissions.SecurityAction.LinkDemand, Flags:=Security.Permissions.SecurityPermissionFlag.UnmanagedCode)> _
 	Public Shared Function OpenApplication(ByVal sFile As String) As Boolean
 
+		Dim sPath As String = sFile
 		' Any exception in this first attempt, including one from splitting the command, moves on
 		' to the second attempt.
 		Try
@@ -66,12 +67,15 @@ Partial Friend Class Functions
 			Using p As Process = New Process
 				' A command starting with a quote is split at the closing quote. For example,
 				' "c:\p\r.exe" "d:\a.txt" gives FileName c:\p\r.exe and Arguments "d:\a.txt" with
-				' a leading space. An unquoted command is split at its first space.
+				' a leading space. A program file comes back unchanged and is started as it is; any
+				' other unquoted command is split at its first space.
 				sFile = Functions.CreateOpenString(sFile)
 				If (sFile.StartsWith(Chr(34))) Then
 					sFile = sFile.Substring(1)
 					p.StartInfo.FileName = sFile.Substring(0, sFile.IndexOf(Chr(34)))
 					p.StartInfo.Arguments = sFile.Substring(sFile.IndexOf(Chr(34)) + 1)
+				ElseIf sFile = sPath Then
+					p.StartInfo.FileName = sFile
 				Else
 					p.StartInfo.FileName = sFile.Substring(0, sFile.IndexOf(" "))
 					p.StartInfo.Arguments = sFile.Substring(sFile.IndexOf(" ") + 1)
@@ -86,7 +90,7 @@ Partial Friend Class Functions
 				Using p As Process = New Process
 					' The second attempt asks for application number 1, the second registered
 					' program.
-					sFile = Functions.CreateOpenString(sFile, 1)
+					sFile = Functions.CreateOpenString(sPath, 1)
 					If (sFile.StartsWith(Chr(34))) Then
 						sFile = sFile.Substring(1)
 						p.StartInfo.FileName = sFile.Substring(0, sFile.IndexOf(Chr(34)))
@@ -96,7 +100,6 @@ Partial Friend Class Functions
 						p.StartInfo.Arguments = sFile.Substring(sFile.IndexOf(" ") + 1)
 					End If
 
-					p.StartInfo.FileName = Functions.CreateOpenString(sFile, 2)
 					p.StartInfo.WindowStyle = ProcessWindowStyle.Normal
 					p.Start()
 				End Using
@@ -119,6 +122,7 @@ Partial Friend Class Functions
 	<Security.Permissions.SecurityPermission(Security.Permissions.SecurityAction.LinkDemand, Flags:=Security.Permissions.SecurityPermissionFlag.UnmanagedCode)> _
 	Public Shared Function OpenApplication(ByVal sFile As String, ByVal oWinStyle As System.Diagnostics.ProcessWindowStyle) As Boolean
 
+		Dim sPath As String = sFile
 		Try
 
 			' Open with normal location
@@ -128,6 +132,8 @@ Partial Friend Class Functions
 					sFile = sFile.Substring(1)
 					p.StartInfo.FileName = sFile.Substring(0, sFile.IndexOf(Chr(34)))
 					p.StartInfo.Arguments = sFile.Substring(sFile.IndexOf(Chr(34)) + 1)
+				ElseIf sFile = sPath Then
+					p.StartInfo.FileName = sFile
 				Else
 					p.StartInfo.FileName = sFile.Substring(0, sFile.IndexOf(" "))
 					p.StartInfo.Arguments = sFile.Substring(sFile.IndexOf(" ") + 1)
@@ -142,7 +148,7 @@ Partial Friend Class Functions
 			' Open with bounds to application
 			Try
 				Using p As Process = New Process
-					sFile = Functions.CreateOpenString(sFile)
+					sFile = Functions.CreateOpenString(sPath, 1)
 					If (sFile.StartsWith(Chr(34))) Then
 						sFile = sFile.Substring(1)
 						p.StartInfo.FileName = sFile.Substring(0, sFile.IndexOf(Chr(34)))
@@ -362,6 +368,7 @@ Partial Friend Class Functions
 		Dim a() As String = Functions.GetApplicationList(".pdf")
 		' The reader name is lowered to match the lowered paths, so matching ignores case.
 		If Not String.IsNullOrEmpty(sReaderName) Then sReaderName = sReaderName.ToLower
+		If a Is Nothing Then Return
 		For Each s As String In a
 			' With no reader given, the first listed program whose path holds adobe, sumatra or
 			' foxit is used. Other programs are passed over.
@@ -447,6 +454,7 @@ Partial Friend Class Functions
 
 		Dim a() As String = Functions.GetApplicationList(".pdf")
 		If Not String.IsNullOrEmpty(sReaderName) Then sReaderName = sReaderName.ToLower
+		If a Is Nothing Then Return
 		For Each s As String In a
 			If Not String.IsNullOrEmpty(sReaderName) Then
 				' Any reader whose path contains the given name receives the same /A search
@@ -486,10 +494,13 @@ Partial Friend Class Functions
 	''' <remarks>28.05.2008 - Icon not always in first element of array.</remarks>
 	Public Shared Function GetApplicationIcon(ByVal sExtention As String, Optional ByVal nApplicationNumber As Integer = 1) As Icon
 
-		' The command must start with a quoted program path, because element 1 of the split is the
-		' text between the first two quotes. The default number 1 means the second registered
+		' A quoted command gives the text between the first two quotes, an unquoted one the text
+		' up to its first space. The default number 1 means the second registered
 		' program.
-		Return Icon.ExtractAssociatedIcon(Functions.ReadApplication(sExtention, nApplicationNumber).Split(Chr(34))(1))
+		Dim sCommand As String = Functions.ReadApplication(sExtention, nApplicationNumber).Trim
+		If String.IsNullOrEmpty(sCommand) Then Return Nothing
+		If sCommand.IndexOf(Chr(34)) < 0 Then Return Icon.ExtractAssociatedIcon(sCommand.Split(" "c)(0))
+		Return Icon.ExtractAssociatedIcon(sCommand.Split(Chr(34))(1))
 
 	End Function
 
@@ -551,6 +562,7 @@ Partial Friend Class Functions
 			' Only whether this key exists matters. When it is absent and a default command
 			' exists, every application number returns that default command.
 			Dim s As Object = Registry.ClassesRoot.OpenSubKey(sExtention & "\OpenWithProgids", False)
+			If Not s Is Nothing Then DirectCast(s, RegistryKey).Close()
 
 			' Try to get default command
 			If (nApplicationNumber = -1) AndAlso (Not String.IsNullOrEmpty(st)) Then Return st
@@ -562,9 +574,10 @@ Partial Friend Class Functions
 				' address the same entries in both places.
 				Dim nCount As Integer = 0
 				Try
-					For Each sk As String In Registry.ClassesRoot.OpenSubKey(sExtention & "\OpenWithProgids", False).GetValueNames()
+					Using oProgIds As RegistryKey = Registry.ClassesRoot.OpenSubKey(sExtention & "\OpenWithProgids", False)
+					For Each sk As String In oProgIds.GetValueNames()
 
-                        st = Registry.GetValue(String.Concat("HKEY_CLASSES_ROOT\", sk, "\shell\Open\", "command"), "", Nothing).ToString
+                        st = CStr(Registry.GetValue(String.Concat("HKEY_CLASSES_ROOT\", sk, "\shell\Open\", "command"), "", Nothing))
 
 						' Commands naming a DLL are never returned, but the index still moves past
 						' them. A number that lands on one finds no match in this loop.
@@ -573,17 +586,20 @@ Partial Friend Class Functions
 						End If
 						nCount += 1
 					Next
+					End Using
 
 					' A missing per-user key throws here and ends the search.
-					For Each sk As String In Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & sExtention & "\OpenWithProgids", False).GetValueNames()
+					Using oProgIds As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & sExtention & "\OpenWithProgids", False)
+					For Each sk As String In oProgIds.GetValueNames()
 
-                        st = Registry.GetValue(String.Concat("HKEY_CLASSES_ROOT\", sk, "\shell\Open\", "command"), "", Nothing).ToString
+                        st = CStr(Registry.GetValue(String.Concat("HKEY_CLASSES_ROOT\", sk, "\shell\Open\", "command"), "", Nothing))
 
                         If (Not st Is Nothing) AndAlso (st.ToLower.IndexOf(".dll") < 0) AndAlso (nCount = nApplicationNumber) Then
 							Return st
 						End If
 						nCount += 1
 					Next
+					End Using
 				Catch
 				End Try
 
@@ -653,7 +669,7 @@ Partial Friend Class Functions
                 ' Add an assembly reference.
                 compilerParameters.GenerateInMemory = True
                 ' At this warning level, warnings also go into results.Errors. Code that only
-                ' warns still yields a message list here and Nothing from CodeGeneration.
+                ' warns still yields a message list here.
                 compilerParameters.TreatWarningsAsErrors = False
                 compilerParameters.WarningLevel = 4
 
@@ -755,8 +771,8 @@ Partial Friend Class Functions
             If Not provider Is Nothing Then provider.Dispose()
         End Try
 
-        ' Any entry in Errors, warnings included, returns Nothing.
-        If results.Errors.Count = 0 Then
+        ' Any entry in Errors that is not a warning returns Nothing.
+        If Not results.Errors.HasErrors Then
             Return results.CompiledAssembly
         Else
             Return Nothing
