@@ -25,8 +25,8 @@ Partial Friend Class Functions
                 If iWin8DpiScaling = 0 Then
 
                     ' 125%, 150% and 200% present a slight challenge to try and calculate.
-                    Dim x As Single = System.Windows.Forms.SystemInformation.WorkingArea.Width
-                    Dim y As Single = System.Windows.Forms.SystemInformation.WorkingArea.Height
+                    Dim x As Single = System.Windows.Forms.SystemInformation.WorkingArea.Height
+                    Dim y As Single = System.Windows.Forms.SystemInformation.WorkingArea.Width
 
                     ' Only these exact working-area sizes change the guess; any other size keeps
                     ' 100.
@@ -538,7 +538,7 @@ Partial Friend Class Functions
         If Is64BitOperationSystem() = True Then
 
             ' On a 64-bit OS the 32-bit Office entries live under WOW6432Node.
-            Dim regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\WOW6432Node\Microsoft\Office", False)
+            Using regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\WOW6432Node\Microsoft\Office", False)
 
 
             Try
@@ -548,19 +548,20 @@ Partial Friend Class Functions
                     ' decides the result.
                     If job.IndexOf("."c) > 0 Then
 
-                        regKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\WOW6432Node\Microsoft\Office\" & nVersion.ToString & ".0\Access Connectivity Engine\InstallRoot", False)
+                        Using rootKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\WOW6432Node\Microsoft\Office\" & nVersion.ToString & ".0\Access Connectivity Engine\InstallRoot", False)
 
                         Try
 
                             ' A missing InstallRoot key or a missing Path value throws here, and
                             ' the Catch returns False.
-                            If regKey.GetValue("Path").ToString IsNot Nothing Then
+                            If rootKey.GetValue("Path").ToString IsNot Nothing Then
                                 Return True
                             End If
 
                         Catch
                             Return False
                         End Try
+                        End Using
 
                     End If
                 Next
@@ -568,31 +569,34 @@ Partial Friend Class Functions
             Catch
                 Return False
             End Try
+            End Using
 
         Else
             ' --- 32 bit ---
-            Dim regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office", False)
+            Using regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office", False)
 
             Try
                 For Each job In regKey.GetSubKeyNames()
                     If job.IndexOf("."c) > 0 Then
-                        regKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office\" & nVersion.ToString & ".0\Access Connectivity Engine\InstallRoot", False)
+                        Using rootKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office\" & nVersion.ToString & ".0\Access Connectivity Engine\InstallRoot", False)
 
                         Try
 
-                            If regKey.GetValue("Path").ToString IsNot Nothing Then
+                            If rootKey.GetValue("Path").ToString IsNot Nothing Then
                                 Return True
                             End If
 
                         Catch
                             Return False
                         End Try
+                        End Using
 
                     End If
                 Next
             Catch
                 Return False
             End Try
+            End Using
         End If
 
         Return False
@@ -603,18 +607,18 @@ Partial Friend Class Functions
 
         If Is64BitOperationSystem() = True Then
 
-            Dim regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office", False)
+            Using regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office", False)
 
             Try
                 For Each job In regKey.GetSubKeyNames()
                     Dim jobSub As String = job
                     If jobSub.IndexOf("."c) > 0 Then
 
-                        regKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office\" & nVersion.ToString & ".0\Access Connectivity Engine\InstallRoot", False)
+                        Using rootKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Office\" & nVersion.ToString & ".0\Access Connectivity Engine\InstallRoot", False)
 
                         Try
 
-                            If regKey.GetValue("Path").ToString IsNot Nothing Then
+                            If rootKey.GetValue("Path").ToString IsNot Nothing Then
                                 Return True   ' II. found
                             End If
 
@@ -622,12 +626,14 @@ Partial Friend Class Functions
                             ' Nix
                             Return False
                         End Try
+                        End Using
 
                     End If
                 Next
             Catch
                 Return False
             End Try
+            End Using
         Else
             ' Nix
             Return False
