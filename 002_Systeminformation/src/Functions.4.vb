@@ -3,6 +3,7 @@ Imports System.IO
 Imports Microsoft.Win32
 Imports System.Runtime.InteropServices
 Imports System.Security.Cryptography
+Imports System.Text.RegularExpressions
 Partial Class Functions
 
     Public Shared Function GetNetRuntime() As List(Of String)
@@ -21,13 +22,17 @@ Partial Class Functions
             For Each k As String In arrayKeyNames
                 If k.IndexOf(".") > 0 AndAlso (k.Substring(1, 1) = "1" Or k.Substring(1, 1) = "2" Or k.Substring(1, 1) = "3") Then
                     Try
-                        v = Registry.LocalMachine.OpenSubKey("Software\Microsoft\NET Framework Setup\NDP\" & k, False).GetValue("Version").ToString()
+                        Using rkv As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\NET Framework Setup\NDP\" & k, False)
+                            v = rkv.GetValue("Version").ToString()
+                        End Using
                     Catch
                         v = k.Replace("v", "")
                     End Try
                     If String.IsNullOrEmpty(v) Then v = k.Replace("v", "")
                     Try
-                        sp = Registry.LocalMachine.OpenSubKey("Software\Microsoft\NET Framework Setup\NDP\" & k, False).GetValue("SP").ToString()
+                        Using rksp As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\NET Framework Setup\NDP\" & k, False)
+                            sp = rksp.GetValue("SP").ToString()
+                        End Using
                     Catch
                         sp = ""
                     End Try
@@ -47,12 +52,16 @@ Partial Class Functions
                     End If
                 Else
                     Try
-                        v = Registry.LocalMachine.OpenSubKey("Software\Microsoft\NET Framework Setup\NDP\" & k & "\Client", False).GetValue("Version").ToString()
+                        Using rkv As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\NET Framework Setup\NDP\" & k & "\Client", False)
+                            v = rkv.GetValue("Version").ToString()
+                        End Using
                     Catch
                         v = k.Replace("v", "")
                     End Try
                     Try
-                        sp = Registry.LocalMachine.OpenSubKey("Software\Microsoft\NET Framework Setup\NDP\" & k & "\Client", False).GetValue("SP").ToString()
+                        Using rksp As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\NET Framework Setup\NDP\" & k & "\Client", False)
+                            sp = rksp.GetValue("SP").ToString()
+                        End Using
                     Catch
                         sp = ""
                     End Try
@@ -326,7 +335,7 @@ Partial Class Functions
                 If sHeight = 360 Then Return "nHD"
                 If sHeight = 480 Then Return "VGA"
             Case 720
-                If sHeight = 420 Then Return "NTSC"
+                If sHeight = 480 Then Return "NTSC"
             Case 768
                 If sHeight = 576 Then Return "PAL"
             Case 800
@@ -498,7 +507,18 @@ Partial Class Functions
         stext = KillBadHTMLScripts(stext, "rlogin:")
         stext = KillBadHTMLScripts(stext, "tn3270:")
         stext = KillBadHTMLScripts(stext, "javascript:")
-        Return stext
+        Return KillHTMLEventHandlers(stext)
+    End Function
+
+    ' Removes event-handler attributes such as onclick from tags. Only whole attributes of a
+    ' tag are walked, so text outside tags and quoted attribute values stay as they are.
+    Private Shared Function KillHTMLEventHandlers(sText As String) As String
+        Dim sPrev As String
+        Do
+            sPrev = sText
+            sText = Regex.Replace(sText, "(<[a-z][^\s/>]*(?:[\s/]+[^\s/=>]+(?>\s*=\s*(?>""[^""]*""|'[^']*'|[^\s>""'][^\s>]*))?)*?)[\s/]+on\w+\s*=\s*(""[^""]*""|'[^']*'|[^\s>]*)", "$1", RegexOptions.IgnoreCase)
+        Loop While sText <> sPrev
+        Return sText
     End Function
 
     Public Shared Function KillBadHTMLScriptsWithoutLinks(stext As String) As String
@@ -520,7 +540,7 @@ Partial Class Functions
         stext = KillBadHTMLScripts(stext, "rlogin:")
         stext = KillBadHTMLScripts(stext, "tn3270:")
         stext = KillBadHTMLScripts(stext, "javascript:")
-        Return stext
+        Return KillHTMLEventHandlers(stext)
     End Function
 
     Private Shared Function KillBadHTMLScripts(sText As String, sTag As String, sEndTag As String) As String
@@ -533,10 +553,10 @@ Partial Class Functions
                 Dim sTagText As String = sText.Substring(sText.ToLower.IndexOf("<" & sTag), sText.Length - sText.ToLower.IndexOf("<" & sTag))
                 If String.IsNullOrEmpty(sEndTag) Then
                     'solange bis beendigendes ">" Zeichen
-                    sTagText = sTagText.Substring(sTagText.ToLower.IndexOf(">") + 1, sTagText.Length - sTagText.ToLower.IndexOf(">") - 1).Trim
+                    sTagText = If(sTagText.IndexOf(">") < 0, "", sTagText.Substring(sTagText.ToLower.IndexOf(">") + 1, sTagText.Length - sTagText.ToLower.IndexOf(">") - 1).Trim)
                 Else
                     sTagText = sTagText.Substring(sTagText.ToLower.IndexOf("</" & sEndTag) + sEndTag.Length + 2, sTagText.Length - sTagText.ToLower.IndexOf("</" & sEndTag) - sEndTag.Length - 2).Trim
-                    If sTagText.Substring(0, 1) = ">" Then sTagText = sTagText.Substring(1, sTagText.Length - 1)
+                    If sTagText.Length > 0 AndAlso sTagText.Substring(0, 1) = ">" Then sTagText = sTagText.Substring(1, sTagText.Length - 1)
                 End If
 
                 'Verbinden ohne den Script-Teil
