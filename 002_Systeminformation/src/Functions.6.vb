@@ -80,7 +80,7 @@ Partial Class Functions
                     Next
                     Return 1
                     'executable
-                Case ".exe", ".dll", ".scr", ".ttf", ".sys", ".ocx"
+                Case ".exe", ".dll", ".scr", ".sys", ".ocx"
                     ' Every extension in this case is checked against the same two bytes and
                     ' reported as executable (4).
                     Dim pattern() As Byte = {&H4D, &H5A} ' MZ
@@ -97,11 +97,11 @@ Partial Class Functions
                     Dim sample(pattern.Length - 1) As Byte
                     Array.Copy(anRawData, 0, sample, 0, pattern.Length)
                     For nIndex As Integer = 0 To sample.Length - 1
-                        If pattern(nIndex) = sample(nIndex) Then
-                            Return -1
+                        If pattern(nIndex) <> sample(nIndex) Then
+                            Return -99
                         End If
                     Next
-                    Return -99
+                    Return -1
                     'document
                 Case ".rtf"
                     Dim pattern() As Byte = {&H7B, &H5C, &H72, &H74, &H66, &H31} '{rtf1
