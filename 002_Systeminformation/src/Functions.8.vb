@@ -69,6 +69,8 @@ Partial Friend Class Functions
             g.DrawImage(picBitmap, rect, 0, 0, picBitmap.Width, _
                        picBitmap.Height, GraphicsUnit.Pixel, ia)
             g.Dispose()
+            picBitmap.Dispose()
+            picBitmap = NewpicBitmap
         End Try
 
         ' CInt rounds half to even, so a height of 25 gives 2 and a height of 35 gives 4.
@@ -141,7 +143,7 @@ Partial Friend Class Functions
             Next ix
             RetStr.Append(Environment.NewLine)
         Next iy
-        ' The caller's bitmap is disposed here, so the caller must not use or dispose it after
+        ' The caller's bitmap is disposed by the time this returns, so the caller must not use or dispose it after
         ' this call.
         picBitmap.Dispose()
         Return RetStr.ToString
@@ -194,7 +196,7 @@ Partial Friend Class Functions
         Dim sbASCII As New StringBuilder
         ' The height keeps the aspect ratio and is halved when bFullHight is False. For
         ' example, 800x600 at width 200 gives 150 rows, or 75 rows when halved.
-        Dim bmpbackupSmall As New Bitmap(picBitmap, nTxtSize, Convert.ToInt32(Math.Floor((nTxtSize * (picBitmap.Height / picBitmap.Width)) / nWidthStep)))
+        Dim bmpbackupSmall As New Bitmap(picBitmap, nTxtSize, Math.Max(1, Convert.ToInt32(Math.Floor((nTxtSize * (picBitmap.Height / picBitmap.Width)) / nWidthStep))))
         Dim fBright As Single
         Dim nPal() As Char = Nothing
         ' oPalette must be one of the listed members; any other value leaves nPal as Nothing,
@@ -244,6 +246,7 @@ Partial Friend Class Functions
             Next
             sbASCII.Append(Environment.NewLine)
         Next
+        bmpbackupSmall.Dispose()
         Return sbASCII.ToString
     End Function
 
@@ -298,16 +301,21 @@ Partial Friend Class Functions
             ' Locale holds a hexadecimal string whose last two digits get a leading "0" to
             ' match the Perflib subkey names, e.g. "00000407" gives "007". A missing key or
             ' value throws and falls back to "009".
-            sLanguageCode = Registry.CurrentUser.OpenSubKey("Control Panel\International", False).GetValue("Locale").ToString
+            Using intlKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Control Panel\International", False)
+                sLanguageCode = intlKey.GetValue("Locale").ToString
+            End Using
             sLanguageCode = "0" & sLanguageCode.Substring(sLanguageCode.Length - 2, 2)
         Catch
             sLanguageCode = "009"
         End Try
         Try
-            For Each sSubKey As String In Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Perflib", False).GetSubKeyNames
+            Using perflibKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Perflib", False)
+            For Each sSubKey As String In perflibKey.GetSubKeyNames
                 ' Counter is a multi-string that alternates an index and a name, so the name
                 ' for an index is the next entry.
-                sCounters = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Perflib\" & sSubKey, False).GetValue("Counter")
+                Using subKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Perflib\" & sSubKey, False)
+                    sCounters = subKey.GetValue("Counter")
+                End Using
                 sc = ""
                 cn = ""
                 For i As Integer = 0 To sCounters.Length - 1
@@ -337,13 +345,14 @@ Partial Friend Class Functions
                         ' The first subkey whose test succeeds is kept.
                         If String.IsNullOrEmpty(sRet) Then
                             sRet = sSubKey
-                        ElseIf Not String.IsNullOrEmpty(sRet) AndAlso String.IsNullOrEmpty(sSubKey) AndAlso sSubKey <> "009" AndAlso sRet <> sLanguageCode Then
+                        ElseIf Not String.IsNullOrEmpty(sRet) AndAlso Not String.IsNullOrEmpty(sSubKey) AndAlso sSubKey <> "009" AndAlso sRet <> sLanguageCode Then
                             sRet = sSubKey
                         End If
                     End If
                 Catch
                 End Try
             Next
+            End Using
         Catch
         End Try
         ' Empty when no subkey passed the test or the Perflib key could not be read.
@@ -356,7 +365,9 @@ Partial Friend Class Functions
         Try
             ' The 009 table is searched for the English name to get its index, which is then
             ' looked up in the requested language.
-            sCounters = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Perflib\009", False).GetValue("Counter")
+            Using englishKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Perflib\009", False)
+                sCounters = englishKey.GetValue("Counter")
+            End Using
             For c As Integer = 0 To sCounters.Length - 1
                 If sCounters(c).Trim = sEnglishCounterName Then
                     ' The index precedes the name. When the name occurs more than once, the
@@ -376,7 +387,9 @@ Partial Friend Class Functions
     Public Shared Function GetPerformanceCounterName(ByVal sLanguage As String, ByVal nCounterNumber As Integer) As String
         Dim sCounters() As String
         Try
-            sCounters = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Perflib\" & sLanguage, False).GetValue("Counter")
+            Using languageKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Perflib\" & sLanguage, False)
+                sCounters = languageKey.GetValue("Counter")
+            End Using
             For c As Integer = 0 To sCounters.Length - 1
                 If sCounters(c).Trim = nCounterNumber.ToString Then
                     ' Returned untrimmed. The result is empty when the language key is missing
