@@ -72,7 +72,7 @@ Partial Friend Class Functions
                 Dim sOperationSystem As String = Functions.GetOperationSystem()
                 Dim n As Boolean
 
-                n = (((sOperationSystem = "Windows 98") Or (sOperationSystem = "Windows 98SE")))
+                n = (((sOperationSystem = "Windows 98") Or (sOperationSystem = "Windows 98 SE")))
                 Return n
             Case eOperationSystem.Windows_ME
                 Return Functions.GetOperationSystem() = "Windows ME"
@@ -303,7 +303,7 @@ Partial Friend Class Functions
     End Function
 
     Public Shared Function GetOperationSystemRegistry() As String
-        Dim rKey As RegistryKey
+        Dim rKey As RegistryKey = Nothing
         Dim sVersion As String
 
         Try
@@ -315,6 +315,8 @@ Partial Friend Class Functions
             sVersion &= "." & rKey.GetValue("CurrentBuildNumber").ToString
         Catch
             sVersion = ""
+        Finally
+            If rKey IsNot Nothing Then rKey.Close()
         End Try
 
         Return sVersion
@@ -507,7 +509,7 @@ Partial Friend Class Functions
                     Case "9"
                     Case "."
                     Case Else
-                        If sDecimal.Substring(0, 1) <> "-" Then
+                        If nCount <> 0 OrElse sDecimal.Substring(0, 1) <> "-" Then
                             Return False
                         End If
                 End Select
@@ -544,10 +546,11 @@ Partial Friend Class Functions
     End Function
 
     Public Shared Function GetDecimalPlaces(ByVal sDecimal As String) As Integer
+        If Not IsDecimal(sDecimal) Then Return 0
         sDecimal = DecimalString(sDecimal)
         ' Counts the characters after the point, so "3.14" gives 2.
         Dim nCount As Integer = (sDecimal.Length - (sDecimal.IndexOf(".") + 1))
-        If nCount > 1 Then
+        If nCount > 0 Then
             Return nCount
         Else
             Return 0
@@ -697,16 +700,13 @@ Partial Friend Class Functions
         Dim oBitmap As Bitmap
         Dim oGraphic As Graphics
 
-        ' The frame border on both sides and the caption are cut off. For example, an 800x600
-        ' form with a 2x2 border and a 23-pixel caption gives a 796x573 bitmap.
-        oBitmap = New Bitmap(oForm.Width - (System.Windows.Forms.SystemInformation.Border3DSize.Width * 2), _
-                             oForm.Height - ((System.Windows.Forms.SystemInformation.Border3DSize.Height * 2) + System.Windows.Forms.SystemInformation.CaptionHeight))
+        ' The window frame and the caption are cut off, so the bitmap holds the client area.
+        oBitmap = New Bitmap(oForm.ClientSize.Width, oForm.ClientSize.Height)
 
         oGraphic = Graphics.FromImage(oBitmap)
         ' Copies screen pixels, so anything covering the form at this moment ends up in the
         ' image.
-        oGraphic.CopyFromScreen(oForm.Left + System.Windows.Forms.SystemInformation.Border3DSize.Width, _
-                                oForm.Top + System.Windows.Forms.SystemInformation.Border3DSize.Height + System.Windows.Forms.SystemInformation.CaptionHeight, 0, 0, oBitmap.Size)
+        oGraphic.CopyFromScreen(oForm.PointToScreen(Point.Empty), Point.Empty, oBitmap.Size)
         oGraphic.Dispose()
 
         If sFile.Trim.Length > 0 Then
