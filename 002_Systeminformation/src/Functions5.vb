@@ -874,9 +874,11 @@ Public Class Functions5
             Else
                 bi.AppendLine("Scaling mode : Unavailable")
             End If
+            SubKey.Close()
 
             SubKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop\PerMonitorSettings", False)
             Dim sRegKey() As String = SubKey.GetSubKeyNames
+            SubKey.Close()
 
             If sRegKey IsNot Nothing Then
                 For Each sKey As String In sRegKey
@@ -884,6 +886,7 @@ Public Class Functions5
                     ' An override key without a DpiValue makes ToString throw, which ends the
                     ' loop and the rest of the block.
                     bi.AppendLine("Monitor " & sKey & " scaling override factor : " & SubKey.GetValue("DpiValue").ToString)
+                    SubKey.Close()
                 Next
             Else
                 bi.AppendLine("Monitor scaling override factor : Unavailable")
@@ -895,6 +898,7 @@ Public Class Functions5
             Else
                 bi.AppendLine("Desktop DPI Override factor : Unavailable")
             End If
+            SubKey.Close()
 
             SubKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", False)
             If SubKey.GetValue("LogPixels") IsNot Nothing Then
@@ -912,6 +916,7 @@ Public Class Functions5
             Else
                 bi.AppendLine("System-wide scale factor : Unavailable")
             End If
+            SubKey.Close()
         Catch
         End Try
 
@@ -1043,6 +1048,7 @@ Public Class Functions5
                 piCounter = New PerformanceCounter
                 Functions.InitPerformanceCounter(piCounter, "Network Interface", "Current Bandwidth", sNetworkInterface)
                 bi.AppendLine("Current Bandwidth : " & Functions.DiskSize(Convert.ToUInt64(piCounter.NextValue())))
+                piCounter.Dispose()
             Next
         Catch
         End Try
@@ -1129,9 +1135,8 @@ Public Class Functions5
                 bi.AppendLine("SQL Server CE " & Is64BitDll(Directorys.GetBaseDirectory & "\System.Data.SqlServerCe 2.0.dll") & fviTemp.FileVersion.ToString)
             End If
 
-            ' The existence test here uses the folder of the process's main module, while the
-            ' version and bitness reads use GetBaseDirectory.
-            If Files.ExistFile(Path.GetDirectoryName(Process.GetCurrentProcess().MainModule.FileName) & "\System.Data.SqlServerCe 3.0.dll") Then
+            ' The existence test and the version and bitness reads all use GetBaseDirectory.
+            If Files.ExistFile(Directorys.GetBaseDirectory & "\System.Data.SqlServerCe 3.0.dll") Then
                 bi.Append("Database Connector : ")
                 fviTemp = FileVersionInfo.GetVersionInfo(Directorys.GetBaseDirectory & "\System.Data.SqlServerCe 3.0.dll")
                 bi.AppendLine("SQL Server CE " & Is64BitDll(Directorys.GetBaseDirectory & "\System.Data.SqlServerCe 3.0.dll") & fviTemp.FileVersion.ToString)
@@ -1878,14 +1883,17 @@ Public Class Functions5
             Else
                 bi.AppendLine("Scaling mode : Unavailable")
             End If
+            SubKey.Close()
 
             SubKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop\PerMonitorSettings", False)
             Dim sRegKey() As String = SubKey.GetSubKeyNames
+            SubKey.Close()
 
             If sRegKey IsNot Nothing Then
                 For Each sKey As String In sRegKey
                     SubKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop\PerMonitorSettings\" & sKey, False)
                     bi.AppendLine("Monitor " & sKey & " scaling override factor : " & SubKey.GetValue("DpiValue").ToString)
+                    SubKey.Close()
                 Next
             Else
                 bi.AppendLine("Monitor scaling override factor : Unavailable")
@@ -1897,6 +1905,7 @@ Public Class Functions5
             Else
                 bi.AppendLine("Desktop DPI Override factor : Unavailable")
             End If
+            SubKey.Close()
 
             SubKey = Registry.CurrentUser.OpenSubKey("Control Panel\Desktop", False)
             If SubKey.GetValue("LogPixels") IsNot Nothing Then
@@ -1911,6 +1920,7 @@ Public Class Functions5
             Else
                 bi.AppendLine("System-wide scale factor : Unavailable")
             End If
+            SubKey.Close()
         Catch
         End Try
 
@@ -1992,6 +2002,7 @@ Public Class Functions5
                 piCounter = New PerformanceCounter
                 Functions.InitPerformanceCounter(piCounter, "Network Interface", "Current Bandwidth", sNetworkInterface)
                 bi.AppendLine("Current Bandwidth : " & Functions.DiskSize(Convert.ToUInt64(piCounter.NextValue())))
+                piCounter.Dispose()
             Next
         Catch
         End Try
@@ -2071,7 +2082,7 @@ Public Class Functions5
                 bi.AppendLine("SQL Server CE " & Is64BitDll(Directorys.GetBaseDirectory & "\System.Data.SqlServerCe 2.0.dll") & fviTemp.FileVersion.ToString)
             End If
 
-            If Files.ExistFile(Path.GetDirectoryName(Process.GetCurrentProcess().MainModule.FileName) & "\System.Data.SqlServerCe 3.0.dll") Then
+            If Files.ExistFile(Directorys.GetBaseDirectory & "\System.Data.SqlServerCe 3.0.dll") Then
                 bi.Append("Database Connector : ")
                 fviTemp = FileVersionInfo.GetVersionInfo(Directorys.GetBaseDirectory & "\System.Data.SqlServerCe 3.0.dll")
                 bi.AppendLine("SQL Server CE " & Is64BitDll(Directorys.GetBaseDirectory & "\System.Data.SqlServerCe 3.0.dll") & fviTemp.FileVersion.ToString)
