@@ -90,6 +90,7 @@ Public Class IniFile
 
                 For nIndex As Integer = 0 To sbyName.Length - 1
                     If sbyName(nIndex).IndexOf(sGroup) <> -1 Then 'Schauen, ob der Gruppen-Name bereits eingetragen wurde 
+                        sEndPart = ""
                         Exit For 'Schleife verlassen, da die Gruppe bereits gefunden wurde
                     Else
                         ' No leading break for an empty file, so it doesn't start with a blank
@@ -120,9 +121,10 @@ Public Class IniFile
             If sGroup <> "" Then
                 If sReadText.IndexOf(sGroup) > -1 Then
 
-                    ' The name is searched in the whole file as a substring, not only inside the
-                    ' group. A match anywhere skips the insertion.
-                    If sReadText.IndexOf(sName) < 0 Then
+                    ' The name is searched only among the lines of the group. A match there
+                    ' updates that line instead of inserting.
+                    Dim nKeyPos As Integer = FindKeyInGroup(sReadText, sName, sGroup)
+                    If nKeyPos < 0 Then
                         nPos = sReadText.IndexOf(sGroup)
 
                         ' Inserts the pair directly after the header. For example, "[G] CrLf b=2"
@@ -145,9 +147,12 @@ Public Class IniFile
                         .WriteStringToFile(sFileNameStore, sMoveString)
 
                     Else
-                        nPos = sReadText.IndexOf(sGroup)
+                        Dim nLineEnd As Integer = sReadText.IndexOfAny(New Char() {ControlChars.Cr, ControlChars.Lf}, nKeyPos)
+                        If nLineEnd < 0 Then nLineEnd = sReadText.Length
 
-                        sMoveString = sReadText.Substring(0, nPos + sGroup.Length) & Environment.NewLine & sName & "=" & sText
+                        sMoveString = sReadText.Substring(0, nKeyPos) & sName & "=" & sText & sReadText.Substring(nLineEnd)
+
+                        .WriteStringToFile(sFileNameStore, sMoveString)
                     End If
 
                 Else
@@ -184,6 +189,20 @@ Public Class IniFile
         ' Returns True on every path that completes; it does not confirm that the pair was stored.
         Return True
 
+    End Function
+
+    Private Function FindKeyInGroup(ByVal sText As String, ByVal sName As String, ByVal sGroup As String) As Integer
+        Dim nLineStart As Integer = sText.IndexOf(sGroup) + sGroup.Length
+        Do While nLineStart < sText.Length
+            Dim nLineEnd As Integer = sText.IndexOfAny(New Char() {ControlChars.Cr, ControlChars.Lf}, nLineStart)
+            If nLineEnd < 0 Then nLineEnd = sText.Length
+            Dim sLine As String = sText.Substring(nLineStart, nLineEnd - nLineStart)
+            If sLine.Trim.StartsWith("[", StringComparison.Ordinal) Then Exit Do
+            Dim nEq As Integer = sLine.IndexOf("=")
+            If nEq > -1 AndAlso sLine.Substring(0, nEq).Trim.ToLower = sName.ToLower Then Return nLineStart
+            nLineStart = nLineEnd + 1
+        Loop
+        Return -1
     End Function
     ''' --------------------------------------------------------------------------------
     ''' <summary>
