@@ -31,6 +31,10 @@ Public Class PrintScreenShot
                 prntdoc.Print()
             End If
         End If
+        ppd.Dispose()
+        pd.Dispose()
+        prntdoc.Dispose()
+        oImage.Dispose()
     End Sub
 
     Public Sub Print(oBitmap As Bitmap, Optional ByVal bPreview As Boolean = False)
@@ -56,6 +60,9 @@ Public Class PrintScreenShot
                 prntdoc.Print()
             End If
         End If
+        ppd.Dispose()
+        pd.Dispose()
+        prntdoc.Dispose()
     End Sub
     Private Sub OnPrintPage(ByVal obj As Object, ByVal ppea As PrintPageEventArgs)
         Dim grfx As Drawing.Graphics = ppea.Graphics
@@ -103,12 +110,12 @@ Public Class PrintScreenShot
                 Catch
                 End Try
             Next
-            bmpCapture = New Bitmap(oForm.Width - System.Windows.Forms.SystemInformation.Border3DSize.Width * 2, oForm.Height - (System.Windows.Forms.SystemInformation.Border3DSize.Height * 2 + System.Windows.Forms.SystemInformation.CaptionHeight + mb))
+            bmpCapture = New Bitmap(oForm.ClientSize.Width, oForm.ClientSize.Height - mb)
 
             graph = Graphics.FromImage(bmpCapture)
 
             ' Copy starts below the border, caption and menu so only the client area is captured.
-            graph.CopyFromScreen(oForm.Left + System.Windows.Forms.SystemInformation.Border3DSize.Width, oForm.Top + System.Windows.Forms.SystemInformation.Border3DSize.Height + System.Windows.Forms.SystemInformation.CaptionHeight + mb, 0, 0, bmpCapture.Size)
+            graph.CopyFromScreen(oForm.PointToScreen(New Point(0, mb)), Point.Empty, bmpCapture.Size)
         Else
             ' Without a form, only the primary screen is captured.
             Dim rc = Screen.PrimaryScreen.Bounds
