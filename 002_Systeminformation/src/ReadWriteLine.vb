@@ -90,10 +90,12 @@ Public Class ReadWriteLine
                     ' The file must already exist. Any exception here, as in every branch, returns
                     ' False.
                     oStreamReader = New StreamReader(sFileName, oCodePage)
+                    tTypeStore = eFileType.Read
             End Select
 
             Return True
         Catch
+            tTypeStore = eFileType.Closed
             Return False
         End Try
 
