@@ -16,10 +16,10 @@ Partial Public Class Systeminfo
       Call InitPerformanceCounter(pcDataRecived, "Network Interface", "Bytes Received", coNetworkAdapter.Text)
       Call InitPerformanceCounter(pcNetworkAdapterSent, "Network Interface", "Packets Sent/sec", coNetworkAdapter.Text)
       Call InitPerformanceCounter(pcNetworkAdapterReceived, "Network Interface", "Packets Received/sec", coNetworkAdapter.Text)
-      Call InitPerformanceCounter(pcNetworkAdapterSentError, "Network Interface", "Packets Received Errors", coNetworkAdapter.Text)
-      Call InitPerformanceCounter(pcNetworkAdapterReceivedError, "Network Interface", "Packets Outbound Errors", coNetworkAdapter.Text)
-      Call InitPerformanceCounter(pcNetworkAdapterSentDiscarded, "Network Interface", "Packets Received Discarded", coNetworkAdapter.Text)
-      Call InitPerformanceCounter(pcNetworkAdapterReceivedDiscarded, "Network Interface", "Packets Outbound Discarded", coNetworkAdapter.Text)
+      Call InitPerformanceCounter(pcNetworkAdapterSentError, "Network Interface", "Packets Outbound Errors", coNetworkAdapter.Text)
+      Call InitPerformanceCounter(pcNetworkAdapterReceivedError, "Network Interface", "Packets Received Errors", coNetworkAdapter.Text)
+      Call InitPerformanceCounter(pcNetworkAdapterSentDiscarded, "Network Interface", "Packets Outbound Discarded", coNetworkAdapter.Text)
+      Call InitPerformanceCounter(pcNetworkAdapterReceivedDiscarded, "Network Interface", "Packets Received Discarded", coNetworkAdapter.Text)
       ' Reset the maxima and error counts so values from the previously chosen adapter do not
       ' carry over into the new one.
       nDataSentMax = 0
@@ -142,6 +142,7 @@ Partial Public Class Systeminfo
   End Sub
 
   Private Sub bgwDatabase_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwDatabase.RunWorkerCompleted
+    If e.Error IsNot Nothing Then Exit Sub
     ' e.Result is Object and is assigned without a cast, so this relies on implicit conversion.
     Dim data As tDatabase = e.Result
     '-----------------------------------------------------------
@@ -218,12 +219,15 @@ Partial Public Class Systeminfo
         '==========================================
 
         For Each dp As tDiskDriveParam In GetDiskDriveParam()
-          ' CULng throws on non-numeric or negative size text. The outer Try then catches it, so
-          ' the power and battery fields below are not filled for this run.
-          Dim sText As String = dp.sModel & "   " & DiskSizeI(CULng(dp.sMaxMediaSize))
-          sText &= " (" & DiskSize(CULng(dp.sMaxMediaSize)) & ")"
+          ' CULng throws on non-numeric or negative size text. Such a drive is skipped and the
+          ' remaining drives are still listed.
+          Try
+            Dim sText As String = dp.sModel & "   " & DiskSizeI(CULng(dp.sMaxMediaSize))
+            sText &= " (" & DiskSize(CULng(dp.sMaxMediaSize)) & ")"
 
-          data.lstDrives.Add(sText)
+            data.lstDrives.Add(sText)
+          Catch
+          End Try
         Next
       End If
 
@@ -269,13 +273,13 @@ Partial Public Class Systeminfo
       End Try
 
       Try
-        ' -1 means the full lifetime is unknown. Otherwise the value is stored as read, without
-        ' conversion.
+        ' -1 means the full lifetime is unknown. Otherwise the value in seconds is stored as
+        ' minutes.
         If System.Windows.Forms.SystemInformation.PowerStatus.BatteryFullLifetime = -1 Then
           data.sBatteryFullLifetime = "unbekannt"
           data.bBatteryFullLifetimeTextAlign = True
         Else
-          Dim nMin As Integer = System.Windows.Forms.SystemInformation.PowerStatus.BatteryFullLifetime
+          Dim nMin As Integer = CInt(System.Windows.Forms.SystemInformation.PowerStatus.BatteryFullLifetime / 60)
           data.sBatteryFullLifetime = nMin.ToString
           data.bBatteryFullLifetimeTextAlign = False
         End If
