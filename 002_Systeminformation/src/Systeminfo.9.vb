@@ -124,8 +124,8 @@ Partial Public Class Systeminfo
             oHardware.lstCurrentClockSpeed.Add(aProcessorParam.sCurrentClockSpeed & " MHz")
         Next
 
-        ' Set from MousePresent.
-        If System.Windows.Forms.SystemInformation.MousePresent Then
+        ' Set from MouseWheelPresent.
+        If System.Windows.Forms.SystemInformation.MouseWheelPresent Then
             oHardware.bIsMouseWeel = True
         Else
             oHardware.bIsMouseWeel = False
@@ -400,6 +400,7 @@ Partial Public Class Systeminfo
         bChange = True
 
         Try
+            coNetworkAdapter.Items.Clear()
             For Each sAdapter As String In GetNetworkAdapterNames()
                 coNetworkAdapter.Items.Add(sAdapter)
             Next
@@ -418,9 +419,9 @@ Partial Public Class Systeminfo
 
             ' Runs before any InitPerformanceCounter call.
             GetPerformanceCounterLanguage()
-            ' Only the first character of the version string is compared, so "6.1.7601" gives 6
+            ' The major version is compared, so "6.1.7601" gives 6
             ' and takes the branch with separate TCPv4 and TCPv6 counters.
-            If Convert.ToInt32(Environment.OSVersion.Version.ToString.Substring(0, 1)) > 5 Then
+            If Environment.OSVersion.Version.Major > 5 Then
                 InitPerformanceCounter(pcNetworkSent, "TCPv4", "Segments Sent/sec", "")
                 InitPerformanceCounter(pcNetworkReceived, "TCPv4", "Segments Received/sec", "")
                 InitPerformanceCounter(pcNetworkRetransmitted, "TCPv4", "Segments Retransmitted/sec", "")
