@@ -330,7 +330,7 @@ Partial Public Class Systeminfo
                         dfCACalendar.Text = SeparateText(culture.OptionalCalendars(0).ToString.Substring(culture.OptionalCalendars(1).ToString.LastIndexOf(".") + 1))
                         dfCACalendarType.Text = SeparateText(culture.OptionalCalendars(0).AlgorithmType.ToString)
                         Dim d As New Date(culture.OptionalCalendars(0).GetYear(DateTime.Now), culture.OptionalCalendars(0).GetMonth(DateTime.Now), culture.OptionalCalendars(0).GetDayOfMonth(DateTime.Now)) '= "12.10.2015 (15.10.2015)"    
-                        dfCAActualDate.Text = dtDate.ToString(culture.DateTimeFormat.ShortDatePattern).Replace(".", culture.DateTimeFormat.DateSeparator) & " (" & d.ToString(CultureInfo.InstalledUICulture.DateTimeFormat.ShortDatePattern).Replace(".", CultureInfo.InstalledUICulture.DateTimeFormat.DateSeparator) & ")"
+                        dfCAActualDate.Text = d.ToString(culture.DateTimeFormat.ShortDatePattern).Replace(".", culture.DateTimeFormat.DateSeparator) & " (" & d.ToString(CultureInfo.InstalledUICulture.DateTimeFormat.ShortDatePattern).Replace(".", CultureInfo.InstalledUICulture.DateTimeFormat.DateSeparator) & ")"
                     ElseIf culture.Calendar.ToString <> culture.OptionalCalendars(1).ToString Then
                         dfCACalendar.Text = SeparateText(culture.OptionalCalendars(1).ToString.Substring(culture.OptionalCalendars(1).ToString.LastIndexOf(".") + 1))
                         dfCACalendarType.Text = SeparateText(culture.OptionalCalendars(1).AlgorithmType.ToString)
