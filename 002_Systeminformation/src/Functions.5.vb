@@ -271,7 +271,7 @@ Partial Friend Class Functions
                     Next
                     Return 1
                 ' A matching header returns 2 (Software) rather than 1.
-                Case ".exe", ".dll", ".scr", ".ttf", ".sys", ".ocx"
+                Case ".exe", ".dll", ".scr", ".sys", ".ocx"
                     Dim tmp As Byte() = {77, 90}
                     Dim hdrBuffer As Byte() = FStream.ReadFileToByte(tmp.Length)
                     For i = 0 To hdrBuffer.Length - 1
@@ -285,10 +285,10 @@ Partial Friend Class Functions
                     Dim tmp As Byte() = {77, 90}
                     Dim hdrBuffer As Byte() = FStream.ReadFileToByte(tmp.Length)
                     For i = 0 To hdrBuffer.Length - 1
-                        ' Unlike the other cases, a matching byte here gives -1 (Potential Risk).
-                        If tmp(i) = hdrBuffer(i) Then Return -1
+                        ' Unlike the other cases, a matching header here gives -1 (Potential Risk).
+                        If tmp(i) <> hdrBuffer(i) Then Return -99
                     Next
-                    Return -99
+                    Return -1
                 Case ".rtf" '{92rtf1
                     Dim tmp As Byte() = {123, 92, 114, 116, 102, 49}
                     Dim hdrBuffer As Byte() = FStream.ReadFileToByte(tmp.Length)
