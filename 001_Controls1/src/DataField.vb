@@ -581,9 +581,7 @@ Public Class DataField
 
     Protected Overrides Sub OnGotFocus(e As System.EventArgs)
         If Editable Then
-            ' Selecting through the parent's collection by Name needs a unique Name; the layout
-            ' constructor assigns a GUID when none is set.
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             Me.BackColor = Color.LightCoral
         End If
         MyBase.OnGotFocus(e)
@@ -1531,6 +1529,7 @@ Public Class DataField
         If Editable AndAlso e.KeyCode = Keys.Delete Then
             Me.Parent.Controls.Remove(Me)
             e.Handled = True
+            Me.Dispose()
         End If
 
     End Sub
@@ -1676,6 +1675,7 @@ LastStepMask:
                     sT.ToolTipText = ToolTipText
                     Dim oPropForm As New PropertyViewer(sT)
                     oPropForm.ShowDialog()
+                    oPropForm.Dispose()
                     ' The dialog result is not checked; the copied values are written back however
                     ' the dialog was closed.
                     ToolTipText = sT.ToolTipText
@@ -1688,6 +1688,7 @@ LastStepMask:
                     sT.Size = Me.Size
                     Dim oPropForm As New PropertyViewer(sT)
                     oPropForm.ShowDialog()
+                    oPropForm.Dispose()
                     ToolTipText = sT.ToolTipText
                     ' Location goes through the shadowing setter, so it snaps when FitToGrid is
                     ' on.
@@ -1737,6 +1738,7 @@ LastStepMask:
                     sPF.Code = Me.Code
                     Dim oPropForm As New PropertyViewer(sPF)
                     oPropForm.ShowDialog()
+                    oPropForm.Dispose()
                     ' OldName keeps the name from before the first rename; later renames leave it
                     ' unchanged.
                     If Me.Name <> sPF.Name AndAlso String.IsNullOrEmpty(OldName) Then
@@ -1787,9 +1789,8 @@ LastStepMask:
 
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
         If Editable Then
-            If bMoving Then
-                ' A drag always ends on the grid, even with FitToGrid off, using the same rounding
-                ' as Location.
+            If bMoving AndAlso Me.FitToGrid Then
+                ' With FitToGrid on, a drag ends on the grid, using the same rounding as Location.
                 MyBase.Location = New Drawing.Point((CInt(Me.Location.X / Me.FitToGridSize.X)) * Me.FitToGridSize.X, CInt(Me.Location.Y / Me.FitToGridSize.Y) * Me.FitToGridSize.Y)
             End If
             bMoving = False
@@ -1878,7 +1879,7 @@ LastStepMask:
                     End If
                 Else
                     If bLeftEdge Then
-                        If bRightEdge Then
+                        If bTopEdge Then
                             Cursor = Cursors.SizeNWSE
                         ElseIf bBottomEdge Then
                             Cursor = Cursors.SizeNESW
@@ -1913,6 +1914,7 @@ LastStepMask:
             If e.KeyCode = Keys.Delete Then
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True

@@ -45,8 +45,8 @@ Public Class Label
         '' dass die Steuerelemente ganz leicht m/einem ziemlich großen Raster (10,23) angepasst werden
 
         If String.IsNullOrEmpty(Me.Name) Then
-            ' A unique name is needed because selection in the mouse and focus handlers looks the
-            ' control up by name in its parent.
+            ' A unique name is needed because the selection below looks the control up by name
+            ' in its parent.
             Me.Name = System.Guid.NewGuid.ToString
         End If
         Me.BringToFront()
@@ -163,11 +163,12 @@ Public Class Label
             Return bEditable
         End Get
         Set(ByVal Value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = Value
             If bEditable Then
-                ' The current colour is saved before the edit colour replaces it. Setting Editable
-                ' to True twice in a row saves LightBlue as the colour to restore.
-                oBackColor = Me.BackColor
+                ' The current colour is saved before the edit colour replaces it, only on a switch
+                ' from False to True, so setting True twice keeps the saved colour.
+                If Not bWasEditable Then oBackColor = Me.BackColor
                 Me.BackColor = System.Drawing.Color.LightBlue
                 oContextMenuStripStore = Me.ContextMenuStrip
             Else
@@ -233,12 +234,12 @@ Public Class Label
         End Get
         Set(ByVal Value As Boolean)
             bMark = Value
-            ' Edit mode shows LightBlue when marked and Blue when unmarked. Outside edit mode the
+            ' Edit mode shows Blue when marked and LightBlue when unmarked. Outside edit mode the
             ' colour saved by Editable is restored.
             If bEditable And bMark Then
-                Me.BackColor = System.Drawing.Color.LightBlue
-            ElseIf bEditable Then
                 Me.BackColor = System.Drawing.Color.Blue
+            ElseIf bEditable Then
+                Me.BackColor = System.Drawing.Color.LightBlue
             Else
                 Me.BackColor = oBackColor
             End If
@@ -361,7 +362,7 @@ Public Class Label
 
             'Dass festgelegt wird welches Steuerelements neu erzeugt wird. 
             '' bzgl. Focus
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
 
             If Me.TextOnlyEditable Then
                 If e.Button = Windows.Forms.MouseButtons.Right Then
@@ -369,6 +370,7 @@ Public Class Label
                     oSettings.Text = Me.Text
                     Dim oGrid As New PropertyViewer(oSettings)
                     oGrid.ShowDialog()
+                    oGrid.Dispose()
                     Me.Text = oSettings.Text
                 End If
             ElseIf Me.ReducedEditable Then
@@ -379,6 +381,7 @@ Public Class Label
                     oSettings.Size = Me.Size
                     Dim oGrid As New PropertyViewer(oSettings)
                     oGrid.ShowDialog()
+                    oGrid.Dispose()
                     Me.Text = oSettings.Text
                     Me.Location = oSettings.Location
                     Me.Size = oSettings.Size
@@ -427,6 +430,7 @@ Public Class Label
                     ' Every field is copied back after the dialog closes, whatever the dialog
                     ' result.
                     oGrid.ShowDialog()
+                    oGrid.Dispose()
                     Me.Text = oSettings.Text
                     Me.Anchor = oSettings.Anchor
                     ' This goes through the shadowed Location, so the dialog value is snapped when
@@ -594,13 +598,13 @@ Public Class Label
 
         'Dass festgelegt wird welches Steuerelements neu erzeugt wird. 
         '' bzgl. Focus
-        Me.Parent.Controls(Me.Name).Select()
+        Me.Select()
 
         If Me.Editable Then
 
-            ' Snapping on release uses the same rounding as the Location setter but runs whether
-            ' or not FitToGrid is set. After a resize nothing is snapped.
-            If bMoving Then
+            ' Snapping on release uses the same rounding as the Location setter and runs only
+            ' when FitToGrid is set. After a resize nothing is snapped.
+            If bMoving AndAlso Me.FitToGrid Then
                 ' Align to fit.
                 MyBase.Location = New System.Drawing.Point( _
                     CInt(Me.Location.X / Me.FitToGridSize.X) * Me.FitToGridSize.X, _
@@ -712,7 +716,7 @@ Public Class Label
                 Else
 
                     If bLeftEdge Then
-                        If bRightEdge Then
+                        If bTopEdge Then
                             MyBase.Cursor = System.Windows.Forms.Cursors.SizeNWSE
                         ElseIf bBottomEdge Then
                             MyBase.Cursor = System.Windows.Forms.Cursors.SizeNESW
@@ -749,9 +753,10 @@ Public Class Label
         If Me.Editable And Not Me.TextOnlyEditable And Not Me.ReducedEditable Then
 
             If e.KeyCode = Keys.Delete Then
-                ' This only detaches the label from its parent; this method does not dispose it.
+                ' This detaches the label from its parent and then disposes it.
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C And CInt(System.Windows.Forms.Control.ModifierKeys) = Keys.Control Then
                 Controls1.CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -770,9 +775,9 @@ Public Class Label
         If Me.Editable Then
             'Dass festgelegt wird welches Steuerelements neu erzeugt wird. 
             '' bzgl. Focus
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             ' Focus colours override the Mark colours. Losing focus always returns to LightBlue,
-            ' even for an unmarked label.
+            ' even for a marked label.
             Me.BackColor = Color.LightCoral
         End If
         MyBase.OnGotFocus(e)
@@ -806,44 +811,46 @@ Public Class Label
             If Me.RightToLeft = Windows.Forms.RightToLeft.Yes Then
                 ' In right-to-left layout the text is aligned to the right edge. Width 200 with
                 ' text measuring 80.4 gives CInt(81.4)=81 and iLeft=119.
-                iLeft = Me.Width - CInt(Me.CreateGraphics.MeasureString(Me.Text, Me.Font).Width + 1)
+                iLeft = Me.Width - CInt(e.Graphics.MeasureString(Me.Text, Me.Font).Width + 1)
             End If
 
             ' DrawString does not process mnemonics, so ampersands are stripped to avoid drawing
             ' them. A doubled && that the label shows as one & vanishes entirely.
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), _
-                Me.Font, _
-                New System.Drawing.SolidBrush(Color.White), _
-                New Point(iLeft, 0))
+            Using oWhiteBrush As New SolidBrush(Color.White), oForeBrush As New SolidBrush(Me.ForeColor)
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), _
+                    Me.Font, _
+                    oWhiteBrush, _
+                    New Point(iLeft, 0))
 
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), _
-                Me.Font, _
-                New System.Drawing.SolidBrush(Color.White), _
-                New Point(iLeft - 2, 0))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), _
+                    Me.Font, _
+                    oWhiteBrush, _
+                    New Point(iLeft - 2, 0))
 
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), _
-                Me.Font, _
-                New System.Drawing.SolidBrush(Color.White), _
-                New Point(iLeft, -1))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), _
+                    Me.Font, _
+                    oWhiteBrush, _
+                    New Point(iLeft, -1))
 
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), _
-                Me.Font, _
-                New System.Drawing.SolidBrush(Color.White), _
-                New Point(iLeft - 2, -1))
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), _
-                Me.Font, _
-                New System.Drawing.SolidBrush(Color.White), _
-                New Point(iLeft, 1))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), _
+                    Me.Font, _
+                    oWhiteBrush, _
+                    New Point(iLeft - 2, -1))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), _
+                    Me.Font, _
+                    oWhiteBrush, _
+                    New Point(iLeft, 1))
 
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), _
-                Me.Font, _
-                New System.Drawing.SolidBrush(Color.White), _
-                New Point(iLeft - 2, 1))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), _
+                    Me.Font, _
+                    oWhiteBrush, _
+                    New Point(iLeft - 2, 1))
 
-            e.Graphics.DrawString(Me.Text.Replace("&", ""), _
-                Me.Font, _
-                New System.Drawing.SolidBrush(Me.ForeColor), _
-                New Point(iLeft - 1, 0))
+                e.Graphics.DrawString(Me.Text.Replace("&", ""), _
+                    Me.Font, _
+                    oForeBrush, _
+                    New Point(iLeft - 1, 0))
+            End Using
 
         End If
     End Sub

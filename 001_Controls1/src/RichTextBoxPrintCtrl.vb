@@ -268,11 +268,12 @@ Public Class RichTextBoxPrintCtrl
             Return bEditable
         End Get
         Set(value As Boolean)
+            Dim bWasEditable As Boolean = bEditable
             bEditable = value
             If bEditable = True Then
                 ' This saves the current color so turning editing off restores it. Setting
-                ' True twice saves LightBlue as the color to restore.
-                oBackColor = Me.BackColor
+                ' True twice keeps the color saved first.
+                If Not bWasEditable Then oBackColor = Me.BackColor
                 Me.BackColor = Color.LightBlue
             Else
                 Me.BackColor = oBackColor
@@ -295,12 +296,12 @@ Public Class RichTextBoxPrintCtrl
         End Get
         Set(value As Boolean)
             bMark = value
-            ' Marked shows LightBlue and unmarked shows Blue, but only while editable.
+            ' Marked shows Blue and unmarked shows LightBlue, but only while editable.
             ' GotFocus and LostFocus later overwrite these colors.
             If bEditable = True And bMark = True Then
-                Me.BackColor = Color.LightBlue
-            ElseIf bEditable = True Then
                 Me.BackColor = Color.Blue
+            ElseIf bEditable = True Then
+                Me.BackColor = Color.LightBlue
             Else
                 Me.BackColor = oBackColor
             End If
@@ -352,6 +353,7 @@ Public Class RichTextBoxPrintCtrl
                     oSetting.Size = Me.Size
                     Dim ofrm As New PropertyViewer(oSetting)
                     ofrm.ShowDialog()
+                    ofrm.Dispose()
                     Me.Location = oSetting.Location
                     Me.Size = oSetting.Size
                 End If
@@ -399,6 +401,7 @@ Public Class RichTextBoxPrintCtrl
                     oSetting.Code = Me.Code
                     Dim ofrm As New PropertyViewer(oSetting)
                     ofrm.ShowDialog()
+                    ofrm.Dispose()
 
                     ' OldName is set only on the first rename, so it keeps the name the
                     ' control had before any change.
@@ -450,8 +453,8 @@ Public Class RichTextBoxPrintCtrl
         '-------------------------------
         If Me.Editable = True Then
 
-            If bMoving = True Then
-                ' After a drag the control snaps even when FitToGrid is False. A resize ends
+            If bMoving = True AndAlso Me.FitToGrid = True Then
+                ' After a drag the control snaps when FitToGrid is True. A resize ends
                 ' unsnapped.
                 MyBase.Location = New Point(CInt(Me.Location.X / Me.FitToGridSize.X) * Me.FitToGridSize.X, CInt(Me.Location.Y / Me.FitToGridSize.Y) * Me.FitToGridSize.Y)
             End If
@@ -576,6 +579,7 @@ Public Class RichTextBoxPrintCtrl
                 ' Parent.
                 Me.Parent.Controls.Remove(Me)
                 e.Handled = True
+                Me.Dispose()
             ElseIf e.KeyCode = Keys.C AndAlso Control.ModifierKeys = Keys.Control Then
                 CopyPasteControls.CopyControl2ClipBoard(Me)
                 e.Handled = True
@@ -604,9 +608,7 @@ Public Class RichTextBoxPrintCtrl
     Protected Overrides Sub OnGotFocus(e As EventArgs)
         '-------------------------------
         If Me.Editable = True Then
-            ' This is found by name, like the constructor, so it depends on unique names
-            ' within the parent.
-            Me.Parent.Controls(Me.Name).Select()
+            Me.Select()
             ' Focus color takes precedence over the Mark colors until focus is lost.
             Me.BackColor = Color.LightCoral
         End If

@@ -325,6 +325,7 @@ Public Partial Class TabControl
 					oSettings.TabPageText = oTabPage.Text
 					Dim oPropertyViewer As PropertyViewer = New PropertyViewer(oSettings, SelectedIndex, TabPages.Count, oTabPage.Text)
 					oPropertyViewer.ShowDialog
+					oPropertyViewer.Dispose
 					oTabPage.Text = oSettings.TabPageText
 				End If
 			Else
@@ -337,6 +338,7 @@ Public Partial Class TabControl
 						oSettings.TabPageText = oTabPage.Text
 						Dim oPropertyViewer As PropertyViewer = New PropertyViewer(oSettings, SelectedIndex, TabPages.Count, oTabPage.Text)
 						oPropertyViewer.ShowDialog
+						oPropertyViewer.Dispose
 						Me.Location = oSettings.Location
 						Me.Size = oSettings.Size
 						oTabPage.Text = oSettings.TabPageText
@@ -463,6 +465,7 @@ Public Partial Class TabControl
 						ElseIf oPropertyViewer.CopyTabPage2Clipbopard Then
 							CopyPasteControls.CopyControl2ClipBoard(SelectedTab.Controls(0), False)
 						End If
+						oPropertyViewer.Dispose
 					End If
 					
 					If e.Button = System.Windows.Forms.MouseButtons.Left Then
@@ -495,8 +498,8 @@ Public Partial Class TabControl
 	
 	Protected Overrides Sub OnMouseUp ( ByVal e As MouseEventArgs)
 		If Editable Then
-			If bMoving Then
-				' Snaps whenever a drag-move ends, whatever FitToGrid says. Writing
+			If bMoving AndAlso FitToGrid Then
+				' Snaps when a drag-move ends and FitToGrid is set. Writing
 				' MyBase.Location here sets the position directly instead of going through the
 				' shadowing Location setter.
 				MyBase.Location = New Point(CInt(Location.X / FitToGridSize.X) * FitToGridSize.X, CInt(Location.Y / FitToGridSize.Y) * FitToGridSize.Y)
