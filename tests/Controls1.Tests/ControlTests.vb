@@ -144,6 +144,13 @@ Public Class ControlTests
             Dim oRenamed As TreeNode = Nothing
             AddHandler oTree.NodeBeginRename, Sub(ByRef s As Object, n As TreeNode) oRenamed = n
             oTree.AllowUserRenameNode = True
+            oTree.SelectedNode = Nothing
+            Ui.Raise(oTree, "OnDoubleClick", EventArgs.Empty)
+            Assert.Null(oRenamed)
+            oTree.SelectedNode = oB
+            Ui.Press(oTree, Keys.End)
+            Assert.Same(oC, oTree.SelectedNode)
+            oTree.SelectedNode = oB
             Ui.Press(oTree, Keys.F2)
             Assert.Same(oB, oRenamed)
             Assert.True(oTree.LabelEdit)
@@ -170,6 +177,9 @@ Public Class ControlTests
                 oGrid.Rows.Add(s)
             Next
             Assert.Equal({"Bonn", "", "Bern"}, Enumerable.Range(0, 3).Select(Function(i) CStr(oGrid.Rows(i).Cells(0).FormattedValue)))
+            ' The grid has no Name; releasing the mouse on it selects it all the same.
+            Ui.Mouse(oGrid, "OnMouseUp", MouseButtons.Left, 5, 5)
+            Assert.True(oGrid.Focused)
         End Using
     End Sub
 
@@ -223,6 +233,12 @@ Public Class ControlTests
             Assert.Equal(New Rectangle(20, 15, 50, 30), oSelect.GetRect())
             Ui.Drag(oSelect, New Point(68, 30), New Point(88, 30))
             Assert.Equal(New Rectangle(20, 15, 70, 30), oSelect.GetRect())
+            ' The right edge pulled past the left one turns the selection round.
+            Ui.Mouse(oSelect, "OnMouseDown", MouseButtons.Left, 88, 30)
+            Ui.Mouse(oSelect, "OnMouseMove", MouseButtons.Left, 5, 30)
+            Ui.Mouse(oSelect, "OnMouseMove", MouseButtons.Left, 10, 30)
+            Ui.Mouse(oSelect, "OnMouseUp", MouseButtons.Left, 10, 30)
+            Assert.Equal(New Rectangle(12, 15, 8, 30), oSelect.GetRect())
             Ui.Mouse(oSelect, "OnMouseClick", MouseButtons.Left, 150, 150)
             Assert.Equal(Rectangle.Empty, oSelect.GetRect())
         End Using

@@ -69,4 +69,73 @@ Public Class EditModeTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A control made in code has no name: in edit mode it still selects itself on focus, and
+    ''' switching edit mode on twice keeps the colour that switching it off brings back.
+    ''' </summary>
+    <Theory>
+    <InlineData(GetType(Controls1.Label))>
+    <InlineData(GetType(Controls1.ComboBox))>
+    <InlineData(GetType(Controls1.CheckBox))>
+    <InlineData(GetType(Controls1.RadioButton))>
+    <InlineData(GetType(Controls1.PushButton))>
+    <InlineData(GetType(Controls1.TreeView))>
+    <InlineData(GetType(Controls1.ListBox))>
+    <InlineData(GetType(Controls1.CheckedListBox))>
+    <InlineData(GetType(Controls1.DataGridView))>
+    <InlineData(GetType(Controls1.MaskedTextBox))>
+    <InlineData(GetType(Controls1.DateTimePicker))>
+    <InlineData(GetType(Controls1.Statusbar))>
+    <InlineData(GetType(Controls1.RichTextBoxPrintCtrl))>
+    <InlineData(GetType(Controls1.ImageBox))>
+    Public Sub MadeInCodeTakesFocusAndKeepsItsColour(ByVal tControl As Type)
+        Using oForm = Ui.NewForm()
+            Dim oControl As Control = CType(Activator.CreateInstance(tControl), Control)
+            oForm.Controls.Add(oControl)
+            Dim oColoured As Control = If(TypeOf oControl Is Controls1.ImageBox, oControl.Controls(0), oControl)
+            Dim oColour As Color = oColoured.BackColor
+            Dim o As Object = oControl
+            o.Editable = True
+            o.Editable = True
+            Ui.Raise(oControl, "OnGotFocus", EventArgs.Empty)
+            Assert.Equal(Color.LightCoral, oColoured.BackColor)
+            o.Editable = False
+            Assert.Equal(oColour, oColoured.BackColor)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The Frame on a TabControl page takes the reduced dialog's values, Location through the
+    ''' grid like any other Frame.
+    ''' </summary>
+    <Fact>
+    Public Sub FrameOnATabPageTakesTheReducedDialog()
+        Using oForm = Ui.NewForm()
+            Dim oTab As New Controls1.TabControl(oForm)
+            Dim oFrame As Controls1.Frame = oTab.TabPages(0).Controls.OfType(Of Controls1.Frame).Single()
+            oFrame.ReducedEditable = True
+            Using Ui.OnDialog(Of Controls1.PropertyViewer)(Sub(p) p.Propertys.Text = "Seite")
+                Ui.Mouse(oFrame, "OnMouseDown", MouseButtons.Right, 5, 5)
+            End Using
+            Assert.Equal("Seite", oFrame.Text)
+        End Using
+    End Sub
+
+    ''' <summary>The full dialog of a MaskedTextBox shows its Code and writes it back.</summary>
+    <Fact>
+    Public Sub MaskedTextBoxDialogKeepsTheCode()
+        Using oForm = Ui.NewForm()
+            Dim oBox As New Controls1.MaskedTextBox(oForm) With {.Code = "PLZ"}
+            Dim sShown As String = Nothing
+            Using Ui.OnDialog(Of Controls1.PropertyViewer)(Sub(p)
+                                                                sShown = p.Propertys.Code
+                                                                p.Propertys.Code = "ORT"
+                                                            End Sub)
+                Ui.Mouse(oBox, "OnMouseDown", MouseButtons.Right, 5, 5)
+            End Using
+            Assert.Equal("PLZ", sShown)
+            Assert.Equal("ORT", oBox.Code)
+        End Using
+    End Sub
+
 End Class
