@@ -3,7 +3,7 @@ Imports System.Linq
 ''' <summary>Jobs 2, 4, 5, 6, 9, 10, 12 and 13: what each control does outside edit mode.</summary>
 Public Class ControlTests
 
-    ''' <summary>Job 2: Heading makes the label bold at the same size, and turning it off gives the font back, also
+    ''' <summary>Heading makes the label bold at the same size, and turning it off gives the font back, also
     ''' after Heading was set True twice, as its dialog does when it closes unchanged.</summary>
     <Fact>
     Public Sub LabelHeadingTurnsBoldAndBack()
@@ -21,7 +21,7 @@ Public Class ControlTests
     End Sub
 
     ''' <summary>
-    ''' Job 4: with AutoCompleteInList a typed key that no item continues is cut off, Enter takes
+    ''' With AutoCompleteInList a typed key that no item continues is cut off, Enter takes
     ''' the first item that starts with the text; ReadOnly shows a DataField in its place.
     ''' </summary>
     <Fact>
@@ -52,7 +52,7 @@ Public Class ControlTests
     End Sub
 
     ''' <summary>
-    ''' Job 5: a CheckBox from the design menu has three states, the ToggleSwitch two (after its
+    ''' A CheckBox from the design menu has three states, the ToggleSwitch two (after its
     ''' settings dialog too), drawn as a knob left on grey or right on green; a new RadioButton
     ''' joins its sibling's group.
     ''' </summary>
@@ -90,7 +90,7 @@ Public Class ControlTests
     End Sub
 
     ''' <summary>
-    ''' Job 6: a stock Picture clears the caption and sizes the button 24 px (40 px for _Big);
+    ''' A stock Picture clears the caption and sizes the button 24 px (40 px for _Big);
     ''' None puts a caption back; TransparentColor clears that colour in the image.
     ''' </summary>
     <Fact>
@@ -117,7 +117,7 @@ Public Class ControlTests
     End Sub
 
     ''' <summary>
-    ''' Job 9: SelectedNodes selects several nodes at once; Insert adds a sub node, Delete removes
+    ''' SelectedNodes selects several nodes at once; Insert adds a sub node, Delete removes
     ''' the node and selects the next, F2 starts a rename; SaveXml and LoadXml keep the tree.
     ''' </summary>
     <Fact>
@@ -166,7 +166,7 @@ Public Class ControlTests
         End Using
     End Sub
 
-    ''' <summary>Job 10: GroupByGrid blanks a cell that repeats the one above it.</summary>
+    ''' <summary>GroupByGrid blanks a cell that repeats the one above it.</summary>
     <Fact>
     Public Sub DataGridViewGroupsRepeatedValues()
         Using oForm = Ui.NewForm()
@@ -183,7 +183,7 @@ Public Class ControlTests
         End Using
     End Sub
 
-    ''' <summary>Job 10: with UserPaint the DateTimePicker paints its own BackColor and ForeColor.</summary>
+    ''' <summary>With UserPaint the DateTimePicker paints its own BackColor and ForeColor.</summary>
     <Fact>
     Public Sub DateTimePickerUserPaintUsesItsColours()
         Using oForm = Ui.NewForm()
@@ -203,7 +203,7 @@ Public Class ControlTests
     End Sub
 
     ''' <summary>
-    ''' Job 12: ImageBoxOld opens a picture (a failed open keeps it) and DrawPixel writes into it;
+    ''' ImageBoxOld opens a picture (a failed open keeps it) and DrawPixel writes into it;
     ''' ImageBoxSelect draws a selection, moves it, widens it and drops it on a click outside.
     ''' </summary>
     <Fact>
@@ -245,7 +245,7 @@ Public Class ControlTests
     End Sub
 
     ''' <summary>
-    ''' Job 13: Print hands the page to user32 SendMessage(EM_FORMATRANGE) between GetHdc and
+    ''' Print hands the page to user32 SendMessage(EM_FORMATRANGE) between GetHdc and
     ''' ReleaseHdc. Mono answers SendMessageA with a stub that formats nothing and returns 0, so
     ''' Print reports 0 (the first character not printed) and the page's Graphics is free again.
     ''' </summary>

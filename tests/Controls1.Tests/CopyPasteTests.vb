@@ -1,6 +1,6 @@
 Imports System.Linq
 
-''' <summary>Job 15 and the copy and paste round trip through the clipboard (CopyPasteControls with ControlStorage).</summary>
+''' <summary>The copy and paste round trip through the clipboard (CopyPasteControls with ControlStorage).</summary>
 Public Class CopyPasteTests
 
     Private Shared Function RoundTrip(ByVal oControl As Control, ByVal oTarget As Control) As Control
@@ -9,7 +9,7 @@ Public Class CopyPasteTests
     End Function
 
     ''' <summary>
-    ''' Job 15: a copied control tree (a Frame holding a Label, a ComboBox with items and a
+    ''' A copied control tree (a Frame holding a Label, a ComboBox with items and a
     ''' TabControl with its pages and their Frames) is rebuilt under new names, in edit mode.
     ''' </summary>
     <Fact>

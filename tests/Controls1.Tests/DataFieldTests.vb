@@ -1,6 +1,6 @@
 Imports eType = Controls1.DataField.eFieldType
 
-''' <summary>Job 3 and the rules of DataField: type defaults, normalised Value, bounds, format and mask.</summary>
+''' <summary>A date field from the design menu and the rules of DataField: type defaults, normalised Value, bounds, format and mask.</summary>
 Public Class DataFieldTests
 
     Private Shared Function NewField(ByVal oForm As Form, ByVal nType As eType) As Controls1.DataField
@@ -10,7 +10,7 @@ Public Class DataFieldTests
         Return oField
     End Function
 
-    ''' <summary>Job 3: a date field made by the design menu turns typed digits into a date when the user leaves it.</summary>
+    ''' <summary>A date field made by the design menu turns typed digits into a date when the user leaves it.</summary>
     <Fact>
     Public Sub DateFieldNormalisesOnLeaving()
         Using oForm = Ui.NewForm()

@@ -8,7 +8,7 @@ Public Class DesignerTests
     End Sub
 
     ''' <summary>
-    ''' Job 7: each insert item of the context menu creates its control, in edit mode, at the
+    ''' Each insert item of the context menu creates its control, in edit mode, at the
     ''' point of the right click that opened the menu (snapped to the grid).
     ''' </summary>
     <Theory>
@@ -41,7 +41,7 @@ Public Class DesignerTests
     End Sub
 
     ''' <summary>
-    ''' Job 7: Copy in one designer's menu and Paste in another's rebuilds the control with its
+    ''' Copy in one designer's menu and Paste in another's rebuilds the control with its
     ''' children at the mouse under a new name; Cut removes it and Paste brings it back by its name.
     ''' </summary>
     <Fact>
@@ -72,7 +72,7 @@ Public Class DesignerTests
     End Sub
 
     ''' <summary>
-    ''' Job 8: the right-click dialog of the TabControl adds a page (with its Frame), moves the
+    ''' The right-click dialog of the TabControl adds a page (with its Frame), moves the
     ''' selected page one place right, and deletes the selected page.
     ''' </summary>
     <Fact>
@@ -99,7 +99,7 @@ Public Class DesignerTests
     End Sub
 
     ''' <summary>
-    ''' Job 14: both dialogs show the object in their grid; PropertyViewer's arrows move the page
+    ''' Both dialogs show the object in their grid; PropertyViewer's arrows move the page
     ''' index within its bounds, its buttons set the clipboard flags and Add closes it;
     ''' PropertyViewer2's copy and cut exclude each other and Delete closes it.
     ''' </summary>

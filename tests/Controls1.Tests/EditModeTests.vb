@@ -1,4 +1,4 @@
-''' <summary>Job 1: edit mode of every control.</summary>
+''' <summary>Edit mode of every control.</summary>
 Public Class EditModeTests
 
     ''' <summary>

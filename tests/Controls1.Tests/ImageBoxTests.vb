@@ -1,6 +1,6 @@
 Imports System.Linq
 
-''' <summary>Job 11 and the rules of ImageBox: file formats, filters, Gauss dithering, transforms, selection.</summary>
+''' <summary>A picture opened, saved and opened again, and the rules of ImageBox: file formats, filters, Gauss dithering, transforms, selection.</summary>
 Public Class ImageBoxTests
 
     ''' <summary>Test picture: red, green, blue over white, white, black.</summary>
@@ -38,7 +38,7 @@ Public Class ImageBoxTests
         Next
     End Sub
 
-    ''' <summary>Job 11: a picture opened in the box is shown, saved as another format and opened again unchanged.</summary>
+    ''' <summary>A picture opened in the box is shown, saved as another format and opened again unchanged.</summary>
     <Fact>
     Public Sub OpenShowSaveAndReopen()
         Using oForm = Ui.NewForm()

@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Linq
 
 ''' <summary>
-''' Issue 3: the program's jobs through its own classes, as the program joins them.
+''' The program's jobs through its own classes, as the program joins them.
 ''' </summary>
 Public Class JobTests
 

@@ -4,7 +4,7 @@ Imports System.IO
 Imports System.Linq
 
 ''' <summary>
-''' Issue 5: Systeminfo's menu items and selection boxes, each raised through its control as a
+''' Systeminfo's menu items and selection boxes, each raised through its control as a
 ''' user's click or choice raises it.
 ''' </summary>
 Public Class MenuTests

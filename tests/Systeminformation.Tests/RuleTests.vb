@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text
 
 ''' <summary>
-''' Issue 3: the rules the jobs rest on, where a slip would show wrong text in a job.
+''' The rules the jobs rest on, where a slip would show wrong text in a job.
 ''' </summary>
 Public Class RuleTests
 

@@ -8,7 +8,7 @@ Imports System.Text.RegularExpressions
 Imports Microsoft.Win32
 
 ''' <summary>
-''' Issue 4's six jobs through the program's own workers and Functions calls, each compared with
+''' The program's jobs on the stand-in's data, through the program's own workers and Functions calls, each compared with
 ''' what the machine says in another way.
 ''' </summary>
 Public Class JobTests
@@ -16,7 +16,7 @@ Public Class JobTests
     Private Const DMI As String = "/sys/class/dmi/id/"
 
     ''' <summary>
-    ''' Job 1: maker, model, BIOS and board as /sys/class/dmi has them, the processor counts as the
+    ''' Maker, model, BIOS and board as /sys/class/dmi has them, the processor counts as the
     ''' kernel's CPU topology, RAM as /proc/meminfo, ports, optical drives and disks as /proc/tty,
     ''' /sys/class/printer and /sys/block.
     ''' </summary>
@@ -46,7 +46,7 @@ Public Class JobTests
     End Sub
 
     ''' <summary>
-    ''' Job 2: coName lists one adapter per PCI display controller and the selected one fills
+    ''' coName lists one adapter per PCI display controller and the selected one fills
     ''' coSettings with the X screen's modes, also when its memory size is unknown (the adapter
     ''' display-adapter adds); the monitor fields are those of the first screen; the report lists
     ''' every adapter, the first with the minimum refresh rate that the tab shows.
@@ -75,7 +75,7 @@ Public Class JobTests
     End Sub
 
     ''' <summary>
-    ''' Job 3: every adapter with its MAC and addresses as System.Net.NetworkInformation has them,
+    ''' Every adapter with its MAC and addresses as System.Net.NetworkInformation has them,
     ''' the address of the selected adapter written again by the one-second update, the workgroup
     ''' of smb.conf, the firewall state of registry values written here, and the internet
     ''' connection as the default routes in /proc/net say.
@@ -141,7 +141,7 @@ Public Class JobTests
     End Sub
 
     ''' <summary>
-    ''' Job 4: the printers lpstat lists with its default selected; that printer's state and
+    ''' The printers lpstat lists with its default selected; that printer's state and
     ''' connection as lpstat says, and its settings as PrinterSettings has them. Needs the queue
     ''' that printer-queue sets up.
     ''' </summary>
@@ -177,7 +177,7 @@ Public Class JobTests
     End Sub
 
     ''' <summary>
-    ''' Job 5: the text export's hardware (maker, processor counts, disks), display (first screen)
+    ''' The text export's hardware (maker, processor counts, disks), display (first screen)
     ''' and network (an IPv4 line per adapter with its MAC) sections.
     ''' </summary>
     <Fact>
@@ -202,7 +202,7 @@ Public Class JobTests
     End Sub
 
     ''' <summary>
-    ''' Job 6: the Allgemein tab's installation date is the local date on which /etc/machine-id was
+    ''' The Allgemein tab's installation date is the local date on which /etc/machine-id was
     ''' written.
     ''' </summary>
     <Fact>
