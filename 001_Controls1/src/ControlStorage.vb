@@ -130,9 +130,9 @@ Public Class ControlStorage
                         Catch
                         End Try
                     Case "Items"
-                        Dim oComboBoxObjectCollection As System.Collections.IEnumerable
-                        oComboBoxObjectCollection = CType(Property_Renamed.GetValue(oControl), System.Collections.IEnumerable)
-                        For Each oObject In oComboBoxObjectCollection
+                        Dim oItemCollection As System.Collections.IEnumerable
+                        oItemCollection = CType(Property_Renamed.GetValue(oControl), System.Collections.IEnumerable)
+                        For Each oObject In oItemCollection
                             oItems.Add(oObject.ToString)
                         Next
                     Case Else
