@@ -920,14 +920,14 @@ Public Class DataField
         If sDate Is Nothing Then sDate = ""
         sDate = sDate.Replace("""", "").Replace("'", "").Replace("#", "").Trim
 
-        ' Everything from the first 't' or 'T' on is dropped, which removes the time part of an
-        ' ISO date-time.
-        If sDate.ToLower.IndexOf("t"c) > -1 Then
+        ' Everything from the first 't' or 'T' on is dropped when a digit comes before it, which
+        ' removes the time part of an ISO date-time but keeps month names such as August.
+        If sDate.ToLower.IndexOf("t"c) > 0 AndAlso Char.IsDigit(sDate, sDate.ToLower.IndexOf("t"c) - 1) Then
             sDate = sDate.Substring(0, sDate.ToLower.IndexOf("t"c))
         Else
             If sDate.IndexOf(":"c) > -1 Then
                 Try
-                    For i = sDate.ToLower.IndexOf(":"c) To sDate.ToLower.IndexOf(":"c) - 2
+                    For i = sDate.ToLower.IndexOf(":"c) - 1 To 0 Step -1
                         Select Case AscW(sDate.Substring(i, 1))
                             Case 48 To 57
 
@@ -1189,11 +1189,11 @@ Public Class DataField
         Dim nRetChar As Integer
 
         If BitConverter.IsLittleEndian Then
-            nRetChar = nChar(0) Or CByte(nChar(1) << 8 And _
-                &H1111111100000000)
+            nRetChar = nChar(0) Or (CInt(nChar(1)) << 8 And _
+                &HFF00)
         Else
-            nRetChar = nChar(1) Or CByte(nChar(0) << 8 And _
-                &H1111111100000000)
+            nRetChar = nChar(1) Or (CInt(nChar(0)) << 8 And _
+                &HFF00)
         End If
         Return nRetChar
     End Function
@@ -1526,7 +1526,7 @@ Public Class DataField
             End If
         End If
 
-        If Editable AndAlso e.KeyCode = Keys.Delete Then
+        If Editable And Not TextOnlyEditable And Not ReducedEditable AndAlso e.KeyCode = Keys.Delete Then
             Me.Parent.Controls.Remove(Me)
             e.Handled = True
             Me.Dispose()

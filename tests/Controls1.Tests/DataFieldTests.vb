@@ -72,6 +72,8 @@ Public Class DataFieldTests
     <InlineData(eType.DATE_FIELD, True, "15", "01.05.{yyyy}", "{yyyy}-05-01")>
     <InlineData(eType.DATE_FIELD, True, "24.12.", "24.12.{yyyy}", "{yyyy}-12-24")>
     <InlineData(eType.DATE_FIELD, True, "31.02.2024", "31.02.2024", "")>
+    <InlineData(eType.DATE_FIELD, True, "01.05.2024 10:30", "01.05.2024", "2024-05-01")>
+    <InlineData(eType.DATE_FIELD, True, "3-August-2024", "03.08.2024", "2024-08-03")>
     <InlineData(eType.MONTH_FIELD, True, "3", "03", "03")>
     <InlineData(eType.MONTH_FIELD, True, "13", "", "")>
     <InlineData(eType.YEAR_FIELD, True, "24", "2024", "2024")>
@@ -79,6 +81,7 @@ Public Class DataFieldTests
     <InlineData(eType.NUMERIC_FIELD, True, "42", "42", "42")>
     <InlineData(eType.NUMERIC_FIELD, True, "-5", "-5", "0")>
     <InlineData(eType.NUMERIC_FIELD, False, "1.000", "0", "0")>
+    <InlineData(eType.NUMERIC_FIELD, False, "4" & ChrW(&H131), "0", "0")>
     <InlineData(eType.DECIMAL_FIELD, True, ".5", "0,5", "0.5")>
     <InlineData(eType.DECIMAL_FIELD, True, "abc", "abc", "0.0")>
     <InlineData(eType.DECIMAL_FIELD, False, "abc", "0,0", "0.0")>

@@ -121,6 +121,23 @@ Public Class EditModeTests
         End Using
     End Sub
 
+    ''' <summary>Delete removes a DataField in the full layout mode only, not while just its text or the reduced dialog is editable.</summary>
+    <Fact>
+    Public Sub DataFieldDeletesOnlyInFullLayoutMode()
+        Using oForm = Ui.NewForm()
+            Dim oField As New Controls1.DataField(oForm) With {.TextOnlyEditable = True}
+            Ui.Press(oField, Keys.Delete)
+            Assert.Same(oForm, oField.Parent)
+            oField.TextOnlyEditable = False
+            oField.ReducedEditable = True
+            Ui.Press(oField, Keys.Delete)
+            Assert.Same(oForm, oField.Parent)
+            oField.ReducedEditable = False
+            Ui.Press(oField, Keys.Delete)
+            Assert.Null(oField.Parent)
+        End Using
+    End Sub
+
     ''' <summary>The full dialog of a MaskedTextBox shows its Code and writes it back.</summary>
     <Fact>
     Public Sub MaskedTextBoxDialogKeepsTheCode()
