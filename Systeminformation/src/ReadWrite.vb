@@ -51,10 +51,11 @@ Public Class ReadWrite
         Return GetUnicodeCodePage(sFilenameStored)
     End Function
     ''' <summary>
-    ''' Returns Encoding.Default when no recognised mark is found, and only for marks that have a
-    ''' matching Encoding property.
+    ''' Returns Encoding.Default when the file is missing or no recognised mark is found, and only
+    ''' for marks that have a matching Encoding property.
     ''' </summary>
     Public Function GetUnicodeCodePage(ByVal sFileName As String) As Encoding
+        If Not System.IO.File.Exists(sFileName) Then Return System.Text.Encoding.Default
         ' UTF-32 LE is tested before UTF-16 LE because FF FE is also the first half of the UTF-32
         ' LE mark, so the shorter test would claim UTF-32 files too.
         If IsUTF32LE(sFileName) Then
@@ -71,6 +72,7 @@ Public Class ReadWrite
         Return System.Text.Encoding.Default
     End Function
     Public Function GetUnicodeCodePageName(ByVal sFileName As String) As String
+        If Not System.IO.File.Exists(sFileName) Then Return "ASCII"
         ' Same order rule as GetUnicodeCodePage: the four-byte UTF-32 marks must be tried before
         ' the two-byte UTF-16 marks they begin with.
         If IsUTF32LE(sFileName) Then
@@ -281,7 +283,7 @@ Public Class ReadWrite
             ' Carriage returns, tabs and backspaces are stripped first, so CRLF files split
             ' cleanly on LF and lines indented with tabs still match the comment markers.
             asLines = ReadFileToString(sFileName).Replace(Convert.ToChar(13), "").Replace(Convert.ToChar(9), "").Replace(Convert.ToChar(8), "").Split(Convert.ToChar(10))
-            For nIndex As Integer = 1 To asLines.Length - 1 Step 1
+            For nIndex As Integer = 0 To asLines.Length - 1 Step 1
                 If sCommentStartChar.Trim <> "" And sCommentStopChar.Trim <> "" Then
                     ' The counter is updated before the line is tested, so a line that opens and
                     ' closes a block on the same line leaves it at zero.
@@ -308,7 +310,7 @@ Public Class ReadWrite
 
         Try
             asLines = ReadFileToString.Replace(Convert.ToChar(13), "").Replace(Convert.ToChar(9), "").Replace(Convert.ToChar(8), "").Split(Convert.ToChar(10))
-            For nIndex As Integer = 1 To asLines.Length - 1 Step 1
+            For nIndex As Integer = 0 To asLines.Length - 1 Step 1
                 If sCommentStartChar.Trim <> "" And sCommentStopChar.Trim <> "" Then
                     If asLines(nIndex).Trim.StartsWith(sCommentStartChar) Then nCommentSection += 1
                     If asLines(nIndex).Trim.StartsWith(sCommentStopChar) Or asLines(nIndex).Trim.EndsWith(sCommentStopChar) Then
@@ -390,7 +392,7 @@ Public Class ReadWrite
     ''' ReadByteBlock.
     ''' </summary>
     Public Function OpenBlockReader(ByVal sFileName As String, ByVal nBlockSize As Integer) As Boolean
-        If Not System.IO.File.Exists(sFilenameStored) Then Return False
+        If Not System.IO.File.Exists(sFileName) Then Return False
         Try
             If Not (oReader Is Nothing) Then oReader.Close()
             If Not (oFile Is Nothing) Then oFile.Dispose()
@@ -407,7 +409,7 @@ Public Class ReadWrite
         Return OpenBlockReader(sFilenameStored, nBlockSize)
     End Function
     Public Function ReadByteBlock() As Byte()
-        If Not System.IO.File.Exists(sFilenameStored) Then Return Nothing
+        If oReader Is Nothing AndAlso Not System.IO.File.Exists(sFilenameStored) Then Return Nothing
         Try
             If (oReader Is Nothing) Then
                 If Not (oFile Is Nothing) Then oFile.Dispose()
@@ -427,7 +429,7 @@ Public Class ReadWrite
     ''' The block size given here is used for this call only; nInternBlockSize stays unchanged.
     ''' </summary>
     Public Function ReadByteBlock(ByVal nBlockSize As Integer) As Byte()
-        If Not System.IO.File.Exists(sFilenameStored) Then Return Nothing
+        If oReader Is Nothing AndAlso Not System.IO.File.Exists(sFilenameStored) Then Return Nothing
         Try
             If (oReader Is Nothing) Then
                 If Not (oFile Is Nothing) Then oFile.Dispose()
@@ -494,7 +496,9 @@ Public Class ReadWrite
                 ' HEAD asks only for the headers, so the size is learned without downloading the
                 ' body.
                 request.Method = "HEAD"
-                response = request.GetResponse.Headers
+                Using oResponse As WebResponse = request.GetResponse
+                    response = oResponse.Headers
+                End Using
                 For Each sHeader As String In response.Keys
                     ' A missing or unparseable Content-Length, like any request error, gives 0, so
                     ' 0 does not tell an empty resource from a failure.
@@ -512,7 +516,9 @@ Public Class ReadWrite
                 request = DirectCast(WebRequest.Create(sURL), HttpWebRequest)
                 request.UserAgent = "Mozilla/5.0 (compatible; MSIE 9.0; Windows NT 6.1; Trident/5.0)"
                 request.Method = "HEAD"
-                response = request.GetResponse.Headers
+                Using oResponse As WebResponse = request.GetResponse
+                    response = oResponse.Headers
+                End Using
                 For Each sHeader As String In response.Keys
                     If sHeader = "Content-Length" Then
                         Try
@@ -643,10 +649,9 @@ Public Class ReadWrite
             End If
             Request.Method = "GET"
             Response = Request.GetResponse
-            Using sr As New StreamReader(Response.GetResponseStream, oCodePage)
-                ' The body is decoded with oCodePage and then encoded again, so the result is the
-                ' text as oCodePage encodes it, not necessarily the bytes as sent.
-                Return oCodePage.GetBytes(sr.ReadToEnd)
+            Using oBody As Stream = Response.GetResponseStream, oBytes As New MemoryStream
+                oBody.CopyTo(oBytes)
+                Return oBytes.ToArray
             End Using
         Catch objException As WebException
             LastError = objException.Message.ToString
@@ -673,8 +678,9 @@ Public Class ReadWrite
             End If
             Request.Method = "GET"
             Response = Request.GetResponse
-            Using sr As New StreamReader(Response.GetResponseStream, oCodePage)
-                Return oCodePage.GetBytes(sr.ReadToEnd)
+            Using oBody As Stream = Response.GetResponseStream, oBytes As New MemoryStream
+                oBody.CopyTo(oBytes)
+                Return oBytes.ToArray
             End Using
         Catch objException As WebException
             LastError = objException.Message.ToString

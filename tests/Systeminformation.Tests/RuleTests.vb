@@ -80,6 +80,71 @@ Public Class RuleTests
     End Sub
 
     ''' <summary>
+    ''' ReadWrite on files: code lines counted from the first line on, a block reader opened for a
+    ''' file given by name, and the code page of a missing file.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadWrite_LinesBlocksAndCodePages()
+        Dim sFolder As String = Ui.TempFolder()
+        Try
+            Dim sCode As String = Path.Combine(sFolder, "code.vb")
+            File.WriteAllText(sCode, "x = 1" & vbCrLf & "' Kommentar" & vbCrLf & "y = 2" & vbCrLf)
+            Using oStored As New ReadWrite(sCode)
+                Assert.Equal(2, oStored.CountLines("'", "", ""))
+                Assert.Equal(2, oStored.CountLines(sCode, "'", "", ""))
+            End Using
+            Using oReader As New ReadWrite()
+                Assert.True(oReader.OpenBlockReader(sCode, 3))
+                Assert.Equal("x =", Encoding.ASCII.GetString(oReader.ReadByteBlock()))
+                Assert.Equal(" 1", Encoding.ASCII.GetString(oReader.ReadByteBlock(2)))
+                oReader.CloseBlockReader()
+                Dim sMissing As String = Path.Combine(sFolder, "fehlt.txt")
+                Assert.Equal(Encoding.Default, oReader.GetUnicodeCodePage(sMissing))
+                Assert.Equal("ASCII", oReader.GetUnicodeCodePageName(sMissing))
+            End Using
+        Finally
+            Directory.Delete(sFolder, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' ReadWrite on the web, against a server on this machine: bytes come as sent, with and
+    ''' without the proxy overload, and the size query closes its response and still gives the
+    ''' size, with and without a user agent.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadWrite_DownloadsBytesAndSizes()
+        Dim bBody() As Byte = {&H89, &H50, &H4E, &H47, &H0, &H80, &HFF, &HFE}
+        Dim oProbe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oProbe.Start()
+        Dim sURL As String = "http://127.0.0.1:" & CType(oProbe.LocalEndpoint, Net.IPEndPoint).Port & "/bild.png"
+        oProbe.Stop()
+        Using oServer As New Net.HttpListener()
+            oServer.Prefixes.Add(sURL.Replace("bild.png", ""))
+            oServer.Start()
+            Dim oServe As New Threading.Thread(Sub()
+                                                   Try
+                                                       Do
+                                                           Dim oContext = oServer.GetContext()
+                                                           oContext.Response.ContentLength64 = bBody.Length
+                                                           If oContext.Request.HttpMethod = "GET" Then oContext.Response.OutputStream.Write(bBody, 0, bBody.Length)
+                                                           oContext.Response.Close()
+                                                       Loop
+                                                   Catch
+                                                   End Try
+                                               End Sub) With {.IsBackground = True}
+            oServe.Start()
+            Using oWeb As New ReadWrite()
+                Assert.Equal(bBody, oWeb.ReadURLToByte(sURL, 10))
+                Assert.Equal(bBody, oWeb.ReadURLToByte(sURL, "", 0, 10))
+                Assert.Equal(CULng(bBody.Length), oWeb.GetURLSize(sURL))
+                Assert.Equal(CULng(bBody.Length), oWeb.GetURLSize(sURL, "Test"))
+            End Using
+            oServer.Stop()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A minimal image: "MZ" pointing to "PE" at 64, file header (one section), optional header
     ''' of magic nMagic with 16 data directories, a section at RVA &amp;H1000 / file &amp;H200 and,
     ''' for nCliFlags &gt;= 0, a CLI header there (cb 72) with those flags.
