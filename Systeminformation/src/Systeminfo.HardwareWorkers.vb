@@ -431,10 +431,10 @@ Partial Public Class Systeminfo
 
             Else
                 ' On this branch only the three IPv4 counters are set up, under the category
-                ' "TCPv". The v6 counters stay uninitialized.
-                InitPerformanceCounter(pcNetworkSent, "TCPv", "Segments Sent/sec", "")
-                InitPerformanceCounter(pcNetworkReceived, "TCPv", "Segments Received/sec", "")
-                InitPerformanceCounter(pcNetworkRetransmitted, "TCPv", "Segments Retransmitted/sec", "")
+                ' "TCP". The v6 counters stay uninitialized.
+                InitPerformanceCounter(pcNetworkSent, "TCP", "Segments Sent/sec", "")
+                InitPerformanceCounter(pcNetworkReceived, "TCP", "Segments Received/sec", "")
+                InitPerformanceCounter(pcNetworkRetransmitted, "TCP", "Segments Retransmitted/sec", "")
             End If
         Catch
         End Try
